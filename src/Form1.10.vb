@@ -473,4 +473,157 @@ Partial Public Class Form1
 
 #End Region
 
+#Region "commands"
+
+    Private Sub C1Command2_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command2.Click
+        Open()
+    End Sub
+
+    Private Sub C1Command4_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command4.Click
+        Save(True)
+    End Sub
+
+    ''' <summary>The input grid on view and its table, or Nothing while an output panel shows.</summary>
+    Private Function gridInView(ByRef tbl As DataTable) As C1FlexGrid
+        If pnl_inptox.Visible Then tbl = Projdat.Tables(0) : Return fg_inputtoxdata
+        If pnl_envconc.Visible Then tbl = Projdat.Tables(1) : Return fg_expdata
+        Return Nothing
+    End Function
+
+    ''' <summary>Input changes clear the output, as an edit in the grids does.</summary>
+    Private Function inputChanging() As Boolean
+        If output = True Then
+            If MsgBox("Changing your input data now will clear your output data, do you want to continue?", MsgBoxStyle.YesNo, "Changing input data") = MsgBoxResult.No Then Return False
+            outputnode.Nodes.Clear()
+            outputnode.ForeColor = Color.Gray
+            output = False
+        End If
+        edited = True
+        Return True
+    End Function
+
+    Private Sub C1Command13_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command13.Click, C1Command12.Click
+        Dim tbl As DataTable = Nothing
+        Dim fg As C1FlexGrid = gridInView(tbl)
+        If fg Is Nothing Then Exit Sub
+        Dim sel As CellRange = fg.Selection
+        Dim text As New System.Text.StringBuilder
+        For r = Math.Max(sel.r1, 1) To sel.r2
+            For c = sel.c1 To sel.c2
+                text.Append(Convert.ToString(tbl.Rows(r - 1)(c)))
+                If c < sel.c2 Then text.Append(vbTab)
+            Next
+            text.Append(vbCrLf)
+        Next
+        Clipboard.SetText(text.ToString())
+        If sender Is C1Command12 Then clearCells()
+    End Sub
+
+    Private Sub C1Command15_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command15.Click
+        clearCells()
+    End Sub
+
+    ''' <summary>Clears the selected cells of the grid on view; the row numbers stay.</summary>
+    Private Sub clearCells()
+        Dim tbl As DataTable = Nothing
+        Dim fg As C1FlexGrid = gridInView(tbl)
+        If fg Is Nothing OrElse Not inputChanging() Then Exit Sub
+        Dim sel As CellRange = fg.Selection
+        For r = Math.Max(sel.r1, 1) To sel.r2
+            For c = Math.Max(sel.c1, 1) To sel.c2
+                tbl.Rows(r - 1)(c) = DBNull.Value
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Pastes lines of tab-separated cells, as copied from a spreadsheet, from the current cell
+    ''' on. Values that are not positive numbers are left out, with the status bar message.
+    ''' </summary>
+    Private Sub C1Command14_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command14.Click
+        Dim tbl As DataTable = Nothing
+        Dim fg As C1FlexGrid = gridInView(tbl)
+        If fg Is Nothing OrElse Not Clipboard.ContainsText() OrElse Not inputChanging() Then Exit Sub
+        paste = True
+        Dim lines() As String = Clipboard.GetText().Replace(vbCr, "").TrimEnd(vbLf).Split(vbLf)
+        For i = 0 To lines.Length - 1
+            Dim cells() As String = lines(i).Split(vbTab)
+            For j = 0 To cells.Length - 1
+                Dim r As Integer = Math.Max(fg.Row, 1) - 1 + i
+                Dim c As Integer = Math.Max(fg.Col, 1) + j
+                If r >= tbl.Rows.Count Or c >= tbl.Columns.Count Then Continue For
+                Dim cell As String = cells(j).Trim()
+                If cell = "" Then
+                    tbl.Rows(r)(c) = DBNull.Value
+                ElseIf c > 1 Then
+                    tbl.Rows(r)(c) = cell
+                ElseIf IsNumeric(cell) AndAlso CDbl(cell) > 0 Then
+                    tbl.Rows(r)(c) = CDbl(cell)
+                Else
+                    Timer1.Start()
+                    StatusBarPanel1.Text = "Please enter only positive numeric values"
+                End If
+            Next
+        Next
+        paste = False
+    End Sub
+
+    ''' <summary>
+    ''' Shows the label collection; with OK the labels become the choices of the label column and
+    ''' the SSD chart shows a series per label.
+    ''' </summary>
+    Private Sub C1Command20_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command20.Click
+        Dim frm As New frm_labels
+        Dim labels As DataTable = Projdat.Tables(2).Copy()
+        frm.DataGridView1.DataSource = labels
+        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            Projdat.Tables(2).Clear()
+            For Each r As DataRow In labels.Rows
+                Projdat.Tables(2).ImportRow(r)
+            Next
+            edited = True
+            applyLabels(True)
+        End If
+        frm.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Activates the label collection (when it holds labels) or ends it: active labels are the
+    ''' choices of the label column and the SSD chart redraws with a series per label.
+    ''' </summary>
+    Private Sub applyLabels(ByVal active As Boolean)
+        Dim names() As String = Projdat.Tables(2).Select("Label is not null").Select(Function(r) CStr(r("Label"))).ToArray()
+        actlabel = active And names.Length > 0
+        Label43.Visible = actlabel
+        TextBox3.Visible = actlabel
+        Button1.Visible = actlabel
+        TextBox3.Text = "User defined"
+        fg_inputtoxdata.Cols(2).ComboList = If(actlabel, String.Join("|", names), Nothing)
+        refreshprefs()
+        If output = True Then Go()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        applyLabels(False)
+    End Sub
+
+    Private Sub TextBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.Click
+        TextBox1.SelectAll()
+    End Sub
+
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            TextBox1_Validated(sender, e)
+            Go()
+        End If
+    End Sub
+
+    ''' <summary>The two unit boxes stay in step, and the chart texts take the unit and type.</summary>
+    Private Sub ComboBox1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.Leave, ComboBox2.Leave, ComboBox4.Leave
+        If sender Is ComboBox4 Then ComboBox1.Text = ComboBox4.Text Else ComboBox4.Text = ComboBox1.Text
+        refreshprefs()
+    End Sub
+
+#End Region
+
 End Class

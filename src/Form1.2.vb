@@ -31,7 +31,7 @@ Partial Public Class Form1
         editing = False
         ' The connection gets no connection string and is not opened here, so one must be assigned
         ' before Open is called.
-        conn = New System.Data.OleDb.OleDbConnection()
+        conn = New OleDb.OleDbConnection()
         ' This node is not attached to TreeView1 here.
         outputnode = New System.Windows.Forms.TreeNode()
         output = False

@@ -76,7 +76,7 @@ Partial Public Class Form1
         C1FlexGrid5(4, 0) = 0.01
         C1FlexGrid5(1, 1) = 0.819
         C1FlexGrid5(2, 1) = 0.895
-        C1FlexGrid5(3, 1) = 0.995
+        C1FlexGrid5(3, 1) = 0.955
         C1FlexGrid5(4, 1) = 1.035
 
         'set KolmogorovSmirnov critical values

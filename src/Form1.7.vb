@@ -51,7 +51,7 @@ ErrH:
         On Error GoTo 0
     End Sub
 
-    Private Sub C1FlexGrid7_ValidateEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.ValidateEditEventArgs) Handles fg_expdata.ValidateEdit
+    Private Sub C1FlexGrid7_ValidateEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.ValidateEditEventArgs) Handles fg_expdata.ValidateEdit, fg_inputtoxdata.ValidateEdit
         Dim ret As MsgBoxResult
         ' Existing output depends on the input grid. The user must accept clearing it before any
         ' edit is kept, and declining cancels the edit.
@@ -68,6 +68,8 @@ ErrH:
         Else
             edited = True
         End If
+        ' Only the value column holds numbers; labels are free text.
+        If e.Col <> 1 Then Exit Sub
         ' 1.1 is formatted in the current culture, so character 2 is the local decimal separator
         ' ("1.1" gives "."; "1,1" gives ","). The branch below flips it to the other separator,
         ' and entries containing that foreign character are rejected.
@@ -77,14 +79,14 @@ ErrH:
         Else
             decimalchar = ","
         End If
-        If fg_expdata.Editor.Text.Contains(decimalchar) = True Then
+        If sender.Editor.Text.Contains(decimalchar) = True Then
             Timer1.Start()
             StatusBarPanel1.Text = "Please use the decimal seperator as specified by your regional settings."
             e.Cancel = True
         End If
         Try
             Dim i As Double
-            i = Double.Parse(fg_expdata.Editor.Text)
+            i = Double.Parse(sender.Editor.Text)
             ' Zero and negative values are rejected as well as non-numeric text.
             If i <= 0 Then
                 Timer1.Start()
@@ -409,7 +411,7 @@ ErrH:
         refreshprefs()
     End Sub
 
-    Private Sub C1Command26_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs)
+    Private Sub C1Command26_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command26.Click
         ' Only the stored preference changes here; refreshprefs decides visibility. The message
         ' explains why nothing appears while no label collection is active.
         If C1Command26.Checked = True Then
@@ -423,7 +425,7 @@ ErrH:
         refreshprefs()
     End Sub
 
-    Private Sub C1Command8_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command8.Click
+    Private Sub C1Command8_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command8.Click, C1Command27.Click
         ' Only C1Chart2 and C1Chart4 have branches, so for any other chart the dialog is never
         ' shown.
         Dim axisprops As frm_axes = New frm_axes

@@ -218,7 +218,7 @@ Partial Public Class Form1
         tbl.Rows.Add(tabrow)
 
         tabrow = tbl.NewRow
-        tabrow(0) = " freq_title"
+        tabrow(0) = "freq_title"
         tabrow(1) = freq_title
         tbl.Rows.Add(tabrow)
 
@@ -383,26 +383,26 @@ save_err:
 #End Region
 
 #Region "Check decimal separator"
-    Private Sub fg_expdata_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles fg_expdata.KeyPress
+    Private Sub fg_expdata_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles fg_expdata.KeyPress, fg_inputtoxdata.KeyPress
         ' KeyDown has already set decim for this key, so only a keypad decimal key in column 1 is
         ' replaced by deci.
-        If fg_expdata.ColSel = 1 And decim = True Then
+        If sender.ColSel = 1 And decim = True Then
             e.Handled = True
             ' Editing is started before sending the key so that deci goes into the cell editor and
             ' not back to the grid.
-            fg_expdata.StartEditing()
+            sender.StartEditing()
             SendKeys.Send(deci)
         End If
     End Sub
 
-    Private Sub fg_expdata_KeyPressEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.KeyPressEditEventArgs) Handles fg_expdata.KeyPressEdit
-        If fg_expdata.ColSel = 1 And decim = True Then
+    Private Sub fg_expdata_KeyPressEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.KeyPressEditEventArgs) Handles fg_expdata.KeyPressEdit, fg_inputtoxdata.KeyPressEdit
+        If sender.ColSel = 1 And decim = True Then
             e.Handled = True
             SendKeys.Send(deci)
         End If
     End Sub
 
-    Private Sub fg_expdata_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles fg_expdata.KeyDown
+    Private Sub fg_expdata_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles fg_expdata.KeyDown, fg_inputtoxdata.KeyDown
         ' KeyDown fires before KeyPress, so this flag is ready when KeyPress decides whether to
         ' swap the character.
         If e.KeyCode = Keys.Decimal Then
@@ -410,9 +410,10 @@ save_err:
         Else
             decim = False
         End If
+        If e.KeyCode = Keys.Delete Then clearCells()
     End Sub
 
-    Private Sub fg_expdata_KeyDownEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.KeyEditEventArgs) Handles fg_expdata.KeyDownEdit
+    Private Sub fg_expdata_KeyDownEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.KeyEditEventArgs) Handles fg_expdata.KeyDownEdit, fg_inputtoxdata.KeyDownEdit
         If e.KeyCode = Keys.Decimal Then
             decim = True
         Else
