@@ -13,12 +13,12 @@ Partial Public Class Form1
 #Region "database"
 
     ''' <summary>
-    ''' Opens the program's database beside the program, keeps the connection open for the
+    ''' Opens the program's database beside the program (ETX.exe), keeps the connection open for the
     ''' preferences and loads the paf tables. Returns "OK", or the error's message.
     ''' </summary>
     Private Function loadHC() As String
         Try
-            conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & System.IO.Path.Combine(Windows.Forms.Application.StartupPath, "etx.mdb")
+            conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & System.IO.Path.Combine(System.IO.Path.GetDirectoryName(GetType(Form1).Assembly.Location), "etx.mdb")
             conn.Open()
             Dim da As New OleDb.OleDbDataAdapter("SELECT * FROM paf5c ORDER BY n", conn)
             da.Fill(hcdata.paf5c)
