@@ -188,7 +188,7 @@ Partial Public Class Form1
         Array.Sort(CType(x.Clone(), Double()), order)
         Dim groups As New List(Of String)
         If actlabel = True Then
-            For Each lr As DataRow In Projdat.Tables(2).Select("Label is not null")
+            For Each lr As DataRow In Projdat.Tables(2).Select("Label is not null", "Row")
                 groups.Add(lr("Label"))
             Next
         End If
@@ -592,7 +592,7 @@ Partial Public Class Form1
     ''' choices of the label column and the SSD chart redraws with a series per label.
     ''' </summary>
     Private Sub applyLabels(ByVal active As Boolean)
-        Dim names() As String = Projdat.Tables(2).Select("Label is not null").Select(Function(r) CStr(r("Label"))).ToArray()
+        Dim names() As String = Projdat.Tables(2).Select("Label is not null", "Row").Select(Function(r) CStr(r("Label"))).ToArray()
         actlabel = active And names.Length > 0
         Label43.Visible = actlabel
         TextBox3.Visible = actlabel
