@@ -186,4 +186,27 @@ Public Class CommandTests
         Assert.AreEqual({-1.0, 3.0}, {f.C1Chart2.ChartArea.AxisX.Min, f.C1Chart2.ChartArea.AxisX.Max})
         Assert.IsFalse(f.C1Chart2.ChartArea.AxisX.AutoMin)
     End Sub
+    <Test>
+    Public Sub SortOrdersTheToxicityDataByValueOrByLabel()
+        Toxicity(f, {30, 10, 20})
+        f.Projdat.Tables(0).Rows(0)(2) = "B"
+        f.Projdat.Tables(0).Rows(1)(2) = "C"
+        f.Projdat.Tables(0).Rows(2)(2) = "A"
+        f.C1Command29.PerformClick()
+        Assert.AreEqual({10, 20, 30}, f.Projdat.Tables(0).Rows.Cast(Of DataRow)().Take(3).Select(Function(r) CDbl(r(1))).ToArray())
+        f.C1Command28.PerformClick()
+        Assert.AreEqual({"A", "B", "C"}, f.Projdat.Tables(0).Rows.Cast(Of DataRow)().Take(3).Select(Function(r) r(2)).ToArray())
+        Assert.AreEqual(200, f.Projdat.Tables(0).Rows.Count)
+    End Sub
+
+    <Test>
+    Public Sub AboutShowsTheVersion()
+        Dim shown As String = Nothing
+        Answer(New Action(Of Form)(Sub(dlg)
+                                       shown = CType(dlg, ETX.frm_about).Label1.Text
+                                       dlg.Close()
+                                   End Sub))
+        f.C1Command11.PerformClick()
+        Assert.AreEqual("ETX 2.3", shown)
+    End Sub
 End Class

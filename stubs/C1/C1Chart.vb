@@ -5,28 +5,26 @@
 ' PropBag is a plain string of "key=value" parts separated by ";", read when it is set:
 '   GroupN=XYPlot|Bar                      chart type of group N (0 or 1)
 '   GroupN.Series=label,pattern,thickness,color,shape,size
-'                                          adds a series: line pattern (None/Solid/Dash/Dot),
+'                                          adds a series: line pattern (None/Solid),
 '                                          line thickness, colour (name or #RRGGBB, used for
 '                                          the line, the symbols and bars), symbol shape
 '                                          (SymbolShapeEnum name), symbol size
-'   Header=text   Header.Visible=true|false   AxisX=text   AxisY=text   Legend=true|false
+'   Header.Visible=true|false   Legend=true|false
 Option Strict Off
 Option Explicit On
 
 Imports System
-Imports System.Collections
 Imports System.Collections.Generic
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
-Imports System.Globalization
 Imports System.IO
 Imports System.Windows.Forms
 
 Namespace C1.Win.C1Chart
 
-    Public Enum Chart2DTypeEnum
+    Friend Enum Chart2DTypeEnum
         XYPlot
         Bar
     End Enum
@@ -34,8 +32,6 @@ Namespace C1.Win.C1Chart
     Public Enum LinePatternEnum
         None
         Solid
-        Dash
-        Dot
     End Enum
 
     Public Enum SymbolShapeEnum
@@ -46,16 +42,6 @@ Namespace C1.Win.C1Chart
         Diamond
         Star
         Cross
-        HollowBox
-        HollowDot
-        HollowTri
-        HollowDiamond
-        InvertedTri
-    End Enum
-
-    Public Enum SeriesDisplayEnum
-        Show
-        Hidden
     End Enum
 
     ''' <summary>Something owned by a chart; a change repaints the chart.</summary>
@@ -83,8 +69,8 @@ Namespace C1.Win.C1Chart
     Public Class Title
         Inherits ChartPart
         Private _text As String = ""
-        Private _visible As Boolean = True
         Private ReadOnly _style As New Style()
+        Friend Visible As Boolean = True
 
         Friend Sub New(ByVal owner As C1Chart)
             Me.Owner = owner
@@ -96,17 +82,7 @@ Namespace C1.Win.C1Chart
                 Return _text
             End Get
             Set(ByVal value As String)
-                _text = If(value, "")
-                Changed()
-            End Set
-        End Property
-
-        Public Property Visible() As Boolean
-            Get
-                Return _visible
-            End Get
-            Set(ByVal value As Boolean)
-                _visible = value
+                _text = value
                 Changed()
             End Set
         End Property
@@ -159,7 +135,7 @@ Namespace C1.Win.C1Chart
                 Return _text
             End Get
             Set(ByVal value As String)
-                _text = If(value, "")
+                _text = value
                 Changed()
             End Set
         End Property
@@ -297,7 +273,7 @@ Namespace C1.Win.C1Chart
         Inherits ChartPart
         Private _color As Color = Color.Blue
         Private _pattern As LinePatternEnum = LinePatternEnum.Solid
-        Private _thickness As Integer = 1
+        Friend Thickness As Integer = 1
 
         Public Property Color() As Color
             Get
@@ -318,23 +294,13 @@ Namespace C1.Win.C1Chart
                 Changed()
             End Set
         End Property
-
-        Public Property Thickness() As Integer
-            Get
-                Return _thickness
-            End Get
-            Set(ByVal value As Integer)
-                _thickness = value
-                Changed()
-            End Set
-        End Property
     End Class
 
     Public Class SymbolStyle
         Inherits ChartPart
         Private _shape As SymbolShapeEnum = SymbolShapeEnum.None
         Private _color As Color = Color.Blue
-        Private _size As Integer = 5
+        Friend Size As Integer = 5
 
         Public Property Shape() As SymbolShapeEnum
             Get
@@ -355,35 +321,16 @@ Namespace C1.Win.C1Chart
                 Changed()
             End Set
         End Property
-
-        Public Property Size() As Integer
-            Get
-                Return _size
-            End Get
-            Set(ByVal value As Integer)
-                _size = value
-                Changed()
-            End Set
-        End Property
     End Class
 
-    ''' <summary>The X or Y values of a series. Setting an item past the end lengthens the
-    ''' array.</summary>
+    ''' <summary>The X or Y values of a series.</summary>
     Public Class ChartDataArray
         Inherits ChartPart
         Private _values As Double() = New Double() {}
 
-        ''' <summary>Takes the values of an array (or other list); empty or non-numeric entries
-        ''' become gaps (NaN).</summary>
+        ''' <summary>Takes the values of an array of numbers.</summary>
         Public Sub CopyDataIn(ByVal data As Object)
-            Dim list As New List(Of Double)
-            Dim e = TryCast(data, IEnumerable)
-            If e IsNot Nothing AndAlso Not TypeOf data Is String Then
-                For Each o As Object In e
-                    list.Add(ToDouble(o))
-                Next
-            End If
-            _values = list.ToArray()
+            _values = CType(data, Double()).Clone()
             Changed()
         End Sub
 
@@ -393,37 +340,16 @@ Namespace C1.Win.C1Chart
             End Get
         End Property
 
-        Default Public Property Item(ByVal index As Integer) As Double
+        Default Public ReadOnly Property Item(ByVal index As Integer) As Double
             Get
                 Return _values(index)
             End Get
-            Set(ByVal value As Double)
-                If index >= _values.Length Then
-                    Dim n = _values.Length
-                    ReDim Preserve _values(index)
-                    For i = n To index - 1
-                        _values(i) = Double.NaN
-                    Next
-                End If
-                _values(index) = value
-                Changed()
-            End Set
         End Property
-
-        Private Shared Function ToDouble(ByVal o As Object) As Double
-            If o Is Nothing OrElse TypeOf o Is DBNull Then Return Double.NaN
-            Try
-                Return Convert.ToDouble(o, CultureInfo.CurrentCulture)
-            Catch ex As Exception
-                Return Double.NaN
-            End Try
-        End Function
     End Class
 
     Public Class ChartDataSeries
         Inherits ChartPart
         Private _label As String = ""
-        Private _display As SeriesDisplayEnum = SeriesDisplayEnum.Show
         Private ReadOnly _x As New ChartDataArray()
         Private ReadOnly _y As New ChartDataArray()
         Private ReadOnly _line As New LineStyle()
@@ -439,17 +365,7 @@ Namespace C1.Win.C1Chart
                 Return _label
             End Get
             Set(ByVal value As String)
-                _label = If(value, "")
-                Changed()
-            End Set
-        End Property
-
-        Public Property Display() As SeriesDisplayEnum
-            Get
-                Return _display
-            End Get
-            Set(ByVal value As SeriesDisplayEnum)
-                _display = value
+                _label = value
                 Changed()
             End Set
         End Property
@@ -497,7 +413,6 @@ Namespace C1.Win.C1Chart
     Public Class SeriesList
         Inherits ChartPart
         Private ReadOnly _list As New List(Of ChartDataSeries)
-        Private Shared ReadOnly Palette As Color() = {Color.Blue, Color.Red, Color.Green, Color.DarkOrange, Color.Purple, Color.Teal, Color.Brown, Color.Magenta, Color.Olive, Color.Navy}
 
         Friend Sub New(ByVal owner As C1Chart)
             Me.Owner = owner
@@ -515,14 +430,9 @@ Namespace C1.Win.C1Chart
             End Get
         End Property
 
-        ''' <summary>Adds an empty series (solid line and dot symbols in the next colour of a
-        ''' palette) and returns it.</summary>
+        ''' <summary>Adds an empty series (solid blue line, no symbols) and returns it.</summary>
         Public Function AddNewSeries() As ChartDataSeries
             Dim s As New ChartDataSeries(Owner)
-            Dim c = Palette(_list.Count Mod Palette.Length)
-            s.LineStyle.Color = c
-            s.SymbolStyle.Color = c
-            s.SymbolStyle.Shape = SymbolShapeEnum.Dot
             _list.Add(s)
             Changed()
             Return s
@@ -530,11 +440,6 @@ Namespace C1.Win.C1Chart
 
         Public Sub RemoveAt(ByVal index As Integer)
             _list.RemoveAt(index)
-            Changed()
-        End Sub
-
-        Public Sub RemoveAll()
-            _list.Clear()
             Changed()
         End Sub
 
@@ -556,24 +461,12 @@ Namespace C1.Win.C1Chart
     End Class
 
     Public Class ChartGroup
-        Inherits ChartPart
-        Private _type As Chart2DTypeEnum = Chart2DTypeEnum.XYPlot
         Private ReadOnly _data As ChartData
+        Friend ChartType As Chart2DTypeEnum = Chart2DTypeEnum.XYPlot
 
         Friend Sub New(ByVal owner As C1Chart)
-            Me.Owner = owner
             _data = New ChartData(owner)
         End Sub
-
-        Public Property ChartType() As Chart2DTypeEnum
-            Get
-                Return _type
-            End Get
-            Set(ByVal value As Chart2DTypeEnum)
-                _type = value
-                Changed()
-            End Set
-        End Property
 
         Public ReadOnly Property ChartData() As ChartData
             Get
@@ -651,8 +544,8 @@ Namespace C1.Win.C1Chart
                 Return _propBag
             End Get
             Set(ByVal value As String)
-                _propBag = If(value, "")
-                ApplyPropBag(_propBag)
+                _propBag = value
+                ApplyPropBag(value)
             End Set
         End Property
 
@@ -664,53 +557,37 @@ Namespace C1.Win.C1Chart
         End Sub
 
         Private Sub ApplyPropBag(ByVal bag As String)
-            For Each g As ChartGroup In New ChartGroup() {_groups.Group0, _groups.Group1}
-                g.ChartData.SeriesList.RemoveAll()
-                g.ChartType = Chart2DTypeEnum.XYPlot
-            Next
             For Each part As String In bag.Split(";"c)
                 Dim eq = part.IndexOf("="c)
-                If eq < 0 Then Continue For
                 Dim key = part.Substring(0, eq).Trim().ToLowerInvariant()
                 Dim v = part.Substring(eq + 1).Trim()
                 Select Case key
                     Case "group0", "group1"
                         Dim g = If(key = "group0", _groups.Group0, _groups.Group1)
-                        g.ChartType = If(v.Equals("Bar", StringComparison.OrdinalIgnoreCase), Chart2DTypeEnum.Bar, Chart2DTypeEnum.XYPlot)
+                        g.ChartType = If(v = "Bar", Chart2DTypeEnum.Bar, Chart2DTypeEnum.XYPlot)
                     Case "group0.series", "group1.series"
                         Dim g = If(key.StartsWith("group0"), _groups.Group0, _groups.Group1)
                         Dim f = v.Split(","c)
                         Dim s = g.ChartData.SeriesList.AddNewSeries()
-                        If f.Length > 0 Then s.Label = f(0).Trim()
-                        If f.Length > 1 Then s.LineStyle.Pattern = ParseEnum(f(1), LinePatternEnum.Solid)
-                        If f.Length > 2 Then s.LineStyle.Thickness = CInt(Val(f(2)))
-                        If f.Length > 3 Then
-                            Dim c = ColorTranslator.FromHtml(f(3).Trim())
-                            s.LineStyle.Color = c
-                            s.SymbolStyle.Color = c
-                        End If
-                        If f.Length > 4 Then s.SymbolStyle.Shape = ParseEnum(f(4), SymbolShapeEnum.None)
-                        If f.Length > 5 Then s.SymbolStyle.Size = CInt(Val(f(5)))
-                    Case "header" : _header.Text = v
+                        s.Label = f(0).Trim()
+                        s.LineStyle.Pattern = [Enum].Parse(GetType(LinePatternEnum), f(1).Trim())
+                        s.LineStyle.Thickness = CInt(f(2))
+                        Dim c = ColorTranslator.FromHtml(f(3).Trim())
+                        s.LineStyle.Color = c
+                        s.SymbolStyle.Color = c
+                        s.SymbolStyle.Shape = [Enum].Parse(GetType(SymbolShapeEnum), f(4).Trim())
+                        s.SymbolStyle.Size = CInt(f(5))
                     Case "header.visible" : _header.Visible = (v.ToLowerInvariant() = "true")
-                    Case "axisx" : _area.AxisX.Text = v
-                    Case "axisy" : _area.AxisY.Text = v
                     Case "legend" : _legend.Visible = (v.ToLowerInvariant() = "true")
                 End Select
             Next
         End Sub
 
-        Private Shared Function ParseEnum(Of T As Structure)(ByVal s As String, ByVal fallback As T) As T
-            Dim r As T = Nothing
-            If [Enum].TryParse(s.Trim(), True, r) Then Return r
-            Return fallback
-        End Function
-
         ''' <summary>Draws the chart at the given size and puts it on the clipboard: a Bitmap and,
         ''' under the format name "PNG", a stream of its PNG bytes (the bitmap alone does not
         ''' come back from the clipboard under Mono/X11; the named PNG stream does).</summary>
         Public Sub SaveImage(ByVal format As ImageFormat, ByVal size As Size)
-            Dim bmp As New Bitmap(Math.Max(1, size.Width), Math.Max(1, size.Height))
+            Dim bmp As New Bitmap(size.Width, size.Height)
             Using g = Graphics.FromImage(bmp)
                 Render(g, New Rectangle(0, 0, bmp.Width, bmp.Height))
             End Using
@@ -737,10 +614,6 @@ Namespace C1.Win.C1Chart
             Next
             bars.AddRange(xy)
             Return bars.ToArray()
-        End Function
-
-        Private Shared Function IsShown(ByVal s As ChartDataSeries) As Boolean
-            Return s.Display = SeriesDisplayEnum.Show
         End Function
 
         ''' <summary>Width of one bar in data units: the smallest spacing of the x values.</summary>
@@ -770,7 +643,6 @@ Namespace C1.Win.C1Chart
                        End Sub
             For Each g As ChartGroup In AllGroups()
                 For Each s As ChartDataSeries In g.ChartData.SeriesList.Items()
-                    If Not IsShown(s) Then Continue For
                     Dim pts = s.Points()
                     Dim half = If(g.ChartType = Chart2DTypeEnum.Bar, BarWidth(pts) / 2, 0)
                     For Each p As PointF In pts
@@ -833,7 +705,7 @@ Namespace C1.Win.C1Chart
                 If _legend.Visible Then
                     For Each grp As ChartGroup In New ChartGroup() {_groups.Group0, _groups.Group1}
                         For Each s As ChartDataSeries In grp.ChartData.SeriesList.Items()
-                            If IsShown(s) AndAlso s.Label <> "" Then entries.Add(New KeyValuePair(Of ChartGroup, ChartDataSeries)(grp, s))
+                            If s.Label <> "" Then entries.Add(New KeyValuePair(Of ChartGroup, ChartDataSeries)(grp, s))
                         Next
                     Next
                 End If
@@ -905,7 +777,6 @@ Namespace C1.Win.C1Chart
                 g.SetClip(plot)
                 For Each grp As ChartGroup In AllGroups()
                     For Each s As ChartDataSeries In grp.ChartData.SeriesList.Items()
-                        If Not IsShown(s) Then Continue For
                         Dim pts = s.Points()
                         If grp.ChartType = Chart2DTypeEnum.Bar Then
                             Dim bw = BarWidth(pts)
@@ -965,10 +836,8 @@ Namespace C1.Win.C1Chart
         End Sub
 
         Private Shared Sub DrawLine(ByVal g As Graphics, ByVal ls As LineStyle, ByVal pts As List(Of PointF))
-            If ls.Pattern = LinePatternEnum.None OrElse ls.Thickness <= 0 Then Return
+            If ls.Pattern = LinePatternEnum.None Then Return
             Using pen As New Pen(ls.Color, ls.Thickness)
-                If ls.Pattern = LinePatternEnum.Dash Then pen.DashStyle = DashStyle.Dash
-                If ls.Pattern = LinePatternEnum.Dot Then pen.DashStyle = DashStyle.Dot
                 Dim run As New List(Of PointF)
                 For Each p As PointF In pts
                     If Single.IsNaN(p.X) Then
@@ -983,23 +852,15 @@ Namespace C1.Win.C1Chart
         End Sub
 
         Private Shared Sub DrawSymbol(ByVal g As Graphics, ByVal ss As SymbolStyle, ByVal p As PointF)
-            If ss.Shape = SymbolShapeEnum.None OrElse ss.Size <= 0 Then Return
+            If ss.Shape = SymbolShapeEnum.None Then Return
             Dim h = ss.Size / 2.0F
             Dim r As New RectangleF(p.X - h, p.Y - h, ss.Size, ss.Size)
-            Dim tri = {New PointF(p.X, p.Y - h), New PointF(p.X + h, p.Y + h), New PointF(p.X - h, p.Y + h)}
-            Dim inv = {New PointF(p.X, p.Y + h), New PointF(p.X + h, p.Y - h), New PointF(p.X - h, p.Y - h)}
-            Dim dia = {New PointF(p.X, p.Y - h), New PointF(p.X + h, p.Y), New PointF(p.X, p.Y + h), New PointF(p.X - h, p.Y)}
             Using br As New SolidBrush(ss.Color), pen As New Pen(ss.Color, 1.5F)
                 Select Case ss.Shape
                     Case SymbolShapeEnum.Dot : g.FillEllipse(br, r)
                     Case SymbolShapeEnum.Box : g.FillRectangle(br, r)
-                    Case SymbolShapeEnum.Tri : g.FillPolygon(br, tri)
-                    Case SymbolShapeEnum.InvertedTri : g.FillPolygon(br, inv)
-                    Case SymbolShapeEnum.Diamond : g.FillPolygon(br, dia)
-                    Case SymbolShapeEnum.HollowDot : g.DrawEllipse(pen, r)
-                    Case SymbolShapeEnum.HollowBox : g.DrawRectangle(pen, r.X, r.Y, r.Width, r.Height)
-                    Case SymbolShapeEnum.HollowTri : g.DrawPolygon(pen, tri)
-                    Case SymbolShapeEnum.HollowDiamond : g.DrawPolygon(pen, dia)
+                    Case SymbolShapeEnum.Tri : g.FillPolygon(br, {New PointF(p.X, p.Y - h), New PointF(p.X + h, p.Y + h), New PointF(p.X - h, p.Y + h)})
+                    Case SymbolShapeEnum.Diamond : g.FillPolygon(br, {New PointF(p.X, p.Y - h), New PointF(p.X + h, p.Y), New PointF(p.X, p.Y + h), New PointF(p.X - h, p.Y)})
                     Case SymbolShapeEnum.Cross
                         g.DrawLine(pen, r.Left, r.Top, r.Right, r.Bottom)
                         g.DrawLine(pen, r.Left, r.Bottom, r.Right, r.Top)

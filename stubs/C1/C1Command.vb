@@ -29,7 +29,7 @@ Namespace C1.Win.C1Command
     ''' Nothing for the main menu and the tool bar.</summary>
     Public Class ContextInfo
         Private ReadOnly _source As Control
-        Public Sub New(ByVal source As Control)
+        Friend Sub New(ByVal source As Control)
             _source = source
         End Sub
         Public ReadOnly Property Source() As Control
@@ -42,7 +42,7 @@ Namespace C1.Win.C1Command
     Public Class ClickEventArgs
         Inherits EventArgs
         Private ReadOnly _info As ContextInfo
-        Public Sub New(ByVal info As ContextInfo)
+        Friend Sub New(ByVal info As ContextInfo)
             _info = info
         End Sub
         Public ReadOnly Property ContextInfo() As ContextInfo
@@ -50,19 +50,6 @@ Namespace C1.Win.C1Command
                 Return _info
             End Get
         End Property
-    End Class
-
-    Public Delegate Sub ClickEventHandler(ByVal sender As Object, ByVal e As ClickEventArgs)
-
-    ''' <summary>Raised (shared) whenever a command, link or link list changes, so that the bars
-    ''' showing them can refresh their items.</summary>
-    Friend NotInheritable Class CommandChanges
-        Private Sub New()
-        End Sub
-        Public Shared Event Changed(ByVal structural As Boolean)
-        Public Shared Sub Raise(ByVal structural As Boolean)
-            RaiseEvent Changed(structural)
-        End Sub
     End Class
 
     ''' <summary>A list of command links (of a menu, the main menu, the tool bar or a context
@@ -75,23 +62,6 @@ Namespace C1.Win.C1Command
                 Add(l)
             Next
         End Sub
-
-        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As C1CommandLink)
-            MyBase.InsertItem(index, item)
-            CommandChanges.Raise(True)
-        End Sub
-        Protected Overrides Sub RemoveItem(ByVal index As Integer)
-            MyBase.RemoveItem(index)
-            CommandChanges.Raise(True)
-        End Sub
-        Protected Overrides Sub SetItem(ByVal index As Integer, ByVal item As C1CommandLink)
-            MyBase.SetItem(index, item)
-            CommandChanges.Raise(True)
-        End Sub
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            CommandChanges.Raise(True)
-        End Sub
     End Class
 
     Public Class C1Commands
@@ -102,96 +72,27 @@ Namespace C1.Win.C1Command
         End Sub
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As C1Command)
             MyBase.InsertItem(index, item)
-            If item IsNot Nothing Then item.Holder = _holder
-            CommandChanges.Raise(True)
+            item.Holder = _holder
         End Sub
     End Class
 
     ''' <summary>One command: shown by links in menus and tool bars; Click runs its handler.</summary>
     Public Class C1Command
-        Private _name As String = ""
-        Private _text As String = ""
-        Private _imageIndex As Integer = -1
-        Private _checked As Boolean
-        Private _shortcut As Shortcut = Shortcut.None
-        Private _shortcutText As String = ""
-        Private _toolTipText As String = ""
         Friend Holder As C1CommandHolder
 
-        Public Event Click As ClickEventHandler
+        Public Event Click(ByVal sender As Object, ByVal e As ClickEventArgs)
 
-        Public Property Name() As String
-            Get
-                Return _name
-            End Get
-            Set(ByVal value As String)
-                _name = value
-            End Set
-        End Property
-
-        Public Property Text() As String
-            Get
-                Return _text
-            End Get
-            Set(ByVal value As String)
-                _text = If(value, "")
-                CommandChanges.Raise(False)
-            End Set
-        End Property
-
-        Public Property ImageIndex() As Integer
-            Get
-                Return _imageIndex
-            End Get
-            Set(ByVal value As Integer)
-                _imageIndex = value
-                CommandChanges.Raise(False)
-            End Set
-        End Property
-
+        Public Property Name() As String = ""
+        Public Property Text() As String = ""
+        Public Property ImageIndex() As Integer = -1
         Public Property Checked() As Boolean
-            Get
-                Return _checked
-            End Get
-            Set(ByVal value As Boolean)
-                _checked = value
-                CommandChanges.Raise(False)
-            End Set
-        End Property
 
         ''' <summary>When True, each click flips Checked before Click is raised.</summary>
         Public Property CheckAutoToggle() As Boolean
 
-        Public Property Shortcut() As Shortcut
-            Get
-                Return _shortcut
-            End Get
-            Set(ByVal value As Shortcut)
-                _shortcut = value
-                CommandChanges.Raise(False)
-            End Set
-        End Property
-
-        Public Property ShortcutText() As String
-            Get
-                Return _shortcutText
-            End Get
-            Set(ByVal value As String)
-                _shortcutText = If(value, "")
-                CommandChanges.Raise(False)
-            End Set
-        End Property
-
-        Public Property ToolTipText() As String
-            Get
-                Return _toolTipText
-            End Get
-            Set(ByVal value As String)
-                _toolTipText = If(value, "")
-                CommandChanges.Raise(False)
-            End Set
-        End Property
-
+        Public Property Shortcut() As Shortcut = Shortcut.None
+        Public Property ShortcutText() As String = ""
+        Public Property ToolTipText() As String = ""
         Public Property ShowTextAsToolTip() As Boolean = True
 
         ''' <summary>Runs the command as a menu would: toggles Checked when CheckAutoToggle is set,
@@ -202,16 +103,9 @@ Namespace C1.Win.C1Command
             RaiseEvent Click(Me, New ClickEventArgs(New ContextInfo(source)))
         End Sub
 
-        Friend ReadOnly Property HasClickHandler() As Boolean
-            Get
-                Return ClickEvent IsNot Nothing
-            End Get
-        End Property
-
         Friend Function GetImage() As Image
-            If Holder Is Nothing OrElse Holder.ImageList Is Nothing Then Return Nothing
-            If _imageIndex < 0 OrElse _imageIndex >= Holder.ImageList.Images.Count Then Return Nothing
-            Return Holder.ImageList.Images(_imageIndex)
+            If ImageIndex < 0 Then Return Nothing
+            Return Holder.ImageList.Images(ImageIndex)
         End Function
     End Class
 
@@ -232,48 +126,29 @@ Namespace C1.Win.C1Command
 
     ''' <summary>A place of a command in a menu or tool bar.</summary>
     Public Class C1CommandLink
-        Private _command As C1Command
         Private _text As String = ""
-        Private _delimiter As Boolean
 
         Public Property Command() As C1Command
-            Get
-                Return _command
-            End Get
-            Set(ByVal value As C1Command)
-                _command = value
-                CommandChanges.Raise(True)
-            End Set
-        End Property
 
         ''' <summary>The link's own text; when empty, the command's text is shown.</summary>
         Public Property Text() As String
             Get
-                If _text = "" AndAlso _command IsNot Nothing Then Return _command.Text
+                If _text = "" Then Return Command.Text
                 Return _text
             End Get
             Set(ByVal value As String)
-                _text = If(value, "")
-                CommandChanges.Raise(False)
+                _text = value
             End Set
         End Property
 
         ''' <summary>A separator line is drawn before this link.</summary>
         Public Property Delimiter() As Boolean
-            Get
-                Return _delimiter
-            End Get
-            Set(ByVal value As Boolean)
-                _delimiter = value
-                CommandChanges.Raise(True)
-            End Set
-        End Property
 
         Public Property SortOrder() As Integer
         Public Property ButtonLook() As ButtonLookFlags = ButtonLookFlags.Default
     End Class
 
-    ''' <summary>Builds and refreshes ToolStrip items from command links.</summary>
+    ''' <summary>Builds ToolStrip items from command links.</summary>
     Friend NotInheritable Class ItemBuilder
         Private Sub New()
         End Sub
@@ -288,43 +163,20 @@ Namespace C1.Win.C1Command
         Public Shared Sub FillMenu(ByVal items As ToolStripItemCollection, ByVal links As C1CommandLinks, ByVal sourceOf As Func(Of Control))
             items.Clear()
             For Each link As C1CommandLink In links
-                If link Is Nothing OrElse link.Command Is Nothing Then Continue For
                 If link.Delimiter AndAlso items.Count > 0 Then items.Add(New ToolStripSeparator())
+                Dim cmd = link.Command
                 Dim mi As New CommandMenuItem()
-                mi.Tag = link
-                Dim sub1 = TryCast(link.Command, C1CommandMenu)
+                mi.Text = link.Text
+                mi.Checked = cmd.Checked
+                mi.Image = cmd.GetImage()
+                Dim sub1 = TryCast(cmd, C1CommandMenu)
                 If sub1 IsNot Nothing Then
                     FillMenu(mi.DropDownItems, sub1.CommandLinks, sourceOf)
                 Else
-                    Dim l As C1CommandLink = link
-                    AddHandler mi.Click, Sub(s, e) l.Command.PerformClick(sourceOf())
+                    AddHandler mi.Click, Sub(s, e) cmd.PerformClick(sourceOf())
+                    If cmd.Shortcut <> Shortcut.None Then mi.ShortcutKeys = CType(cmd.Shortcut, Keys)
                 End If
-                UpdateMenuItem(mi)
                 items.Add(mi)
-            Next
-        End Sub
-
-        Public Shared Sub UpdateMenuItem(ByVal mi As ToolStripMenuItem)
-            Dim link = TryCast(mi.Tag, C1CommandLink)
-            If link Is Nothing OrElse link.Command Is Nothing Then Return
-            Dim cmd = link.Command
-            mi.Text = link.Text
-            mi.Checked = cmd.Checked
-            mi.Image = cmd.GetImage()
-            Dim sk As Keys = Keys.None
-            ' A shortcut is bound only when the command has a handler, so that keys such as
-            ' Ctrl+C or Del keep working in text boxes when no handler would use them.
-            If cmd.Shortcut <> Shortcut.None AndAlso cmd.HasClickHandler AndAlso Not TypeOf cmd Is C1CommandMenu Then
-                sk = CType(cmd.Shortcut, Keys)
-            End If
-            Try
-                If mi.ShortcutKeys <> sk Then mi.ShortcutKeys = sk
-            Catch ex As Exception
-                ' not a shortcut a menu item accepts
-            End Try
-            If cmd.ShortcutText <> "" Then mi.ShortcutKeyDisplayString = cmd.ShortcutText
-            For Each child As ToolStripItem In mi.DropDownItems
-                If TypeOf child Is ToolStripMenuItem Then UpdateMenuItem(DirectCast(child, ToolStripMenuItem))
             Next
         End Sub
     End Class
@@ -362,23 +214,17 @@ Namespace C1.Win.C1Command
     End Class
 
     ''' <summary>Holds the commands of a form, their image list, and the context menus of
-    ''' controls.</summary>
+    ''' controls. The bars that show its commands build their items when its initialization
+    ''' ends.</summary>
     Public Class C1CommandHolder
         Inherits Component
         Implements ISupportInitialize
 
         Private ReadOnly _commands As C1Commands
-        Private _imageList As ImageList
-        Private _initializing As Boolean
         Private ReadOnly _bars As New List(Of ICommandBar)
 
         Public Sub New()
             _commands = New C1Commands(Me)
-        End Sub
-
-        Public Sub New(ByVal container As IContainer)
-            Me.New()
-            If container IsNot Nothing Then container.Add(Me)
         End Sub
 
         Public ReadOnly Property Commands() As C1Commands
@@ -388,47 +234,24 @@ Namespace C1.Win.C1Command
         End Property
 
         Public Property ImageList() As ImageList
-            Get
-                Return _imageList
-            End Get
-            Set(ByVal value As ImageList)
-                _imageList = value
-                CommandChanges.Raise(False)
-            End Set
-        End Property
-
         Public Property ImageTransparentColor() As Color = Color.Transparent
         Public Property Owner() As Control
 
         ''' <summary>Attaches a context menu to a control (right click opens it; its commands get the
         ''' control as ContextInfo.Source).</summary>
         Public Sub SetC1ContextMenu(ByVal control As Control, ByVal contextMenu As C1ContextMenu)
-            If control Is Nothing Then Return
-            If contextMenu Is Nothing Then
-                control.ContextMenuStrip = Nothing
-                Return
-            End If
-            If contextMenu.Holder Is Nothing Then contextMenu.Holder = Me
             contextMenu.Attach(control)
         End Sub
 
-        Friend ReadOnly Property Initializing() As Boolean
-            Get
-                Return _initializing
-            End Get
-        End Property
-
         Friend Sub Register(ByVal bar As ICommandBar)
-            If Not _bars.Contains(bar) Then _bars.Add(bar)
+            _bars.Add(bar)
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-            _initializing = True
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-            _initializing = False
-            For Each b As ICommandBar In _bars.ToArray()
+            For Each b As ICommandBar In _bars
                 b.RebuildItems()
             Next
         End Sub
@@ -445,12 +268,6 @@ Namespace C1.Win.C1Command
 
         Private ReadOnly _links As New C1CommandLinks()
         Private _holder As C1CommandHolder
-        Private _dirty As Boolean = True
-
-        Public Sub New()
-            MyBase.New()
-            AddHandler CommandChanges.Changed, AddressOf OnCommandsChanged
-        End Sub
 
         Public ReadOnly Property CommandLinks() As C1CommandLinks
             Get
@@ -464,42 +281,14 @@ Namespace C1.Win.C1Command
             End Get
             Set(ByVal value As C1CommandHolder)
                 _holder = value
-                If value IsNot Nothing Then value.Register(Me)
-                _dirty = True
+                value.Register(Me)
             End Set
         End Property
 
         Public Property VisualStyle() As VisualStyle = VisualStyle.Custom
 
-        Private Function Initializing() As Boolean
-            Return _holder Is Nothing OrElse _holder.Initializing
-        End Function
-
-        Private Sub OnCommandsChanged(ByVal structural As Boolean)
-            If structural Then _dirty = True
-            If Initializing() Then Return
-            If _dirty Then
-                RebuildItems()
-            Else
-                For Each it As ToolStripItem In Items
-                    If TypeOf it Is ToolStripMenuItem Then ItemBuilder.UpdateMenuItem(DirectCast(it, ToolStripMenuItem))
-                Next
-            End If
-        End Sub
-
         Private Sub RebuildItems() Implements ICommandBar.RebuildItems
-            _dirty = False
             ItemBuilder.FillMenu(Items, _links, Function() Nothing)
-        End Sub
-
-        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
-            If _dirty Then RebuildItems()
-            MyBase.OnHandleCreated(e)
-        End Sub
-
-        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-            RemoveHandler CommandChanges.Changed, AddressOf OnCommandsChanged
-            MyBase.Dispose(disposing)
         End Sub
     End Class
 
@@ -511,12 +300,10 @@ Namespace C1.Win.C1Command
 
         Private ReadOnly _links As New C1CommandLinks()
         Private _holder As C1CommandHolder
-        Private _dirty As Boolean = True
         Private _movable As Boolean = True
 
         Public Sub New()
             MyBase.New()
-            AddHandler CommandChanges.Changed, AddressOf OnCommandsChanged
         End Sub
 
         Public ReadOnly Property CommandLinks() As C1CommandLinks
@@ -531,8 +318,7 @@ Namespace C1.Win.C1Command
             End Get
             Set(ByVal value As C1CommandHolder)
                 _holder = value
-                If value IsNot Nothing Then value.Register(Me)
-                _dirty = True
+                value.Register(Me)
             End Set
         End Property
 
@@ -548,67 +334,29 @@ Namespace C1.Win.C1Command
             End Set
         End Property
 
-        Private Function Initializing() As Boolean
-            Return _holder Is Nothing OrElse _holder.Initializing
-        End Function
-
-        Private Sub OnCommandsChanged(ByVal structural As Boolean)
-            If structural Then _dirty = True
-            If Initializing() Then Return
-            If _dirty Then
-                RebuildItems()
-            Else
-                For Each it As ToolStripItem In Items
-                    UpdateButton(it)
-                Next
-            End If
-        End Sub
-
         Private Sub RebuildItems() Implements ICommandBar.RebuildItems
-            _dirty = False
             Items.Clear()
             For Each link As C1CommandLink In _links
-                If link Is Nothing OrElse link.Command Is Nothing Then Continue For
                 If link.Delimiter AndAlso Items.Count > 0 Then Items.Add(New ToolStripSeparator())
+                Dim cmd = link.Command
+                Dim img = cmd.GetImage()
                 Dim b As New ToolStripButton()
-                b.Tag = link
                 b.ImageScaling = ToolStripItemImageScaling.None
-                Dim l As C1CommandLink = link
-                AddHandler b.Click, Sub(s, e) l.Command.PerformClick(Nothing)
-                UpdateButton(b)
+                AddHandler b.Click, Sub(s, e) cmd.PerformClick(Nothing)
+                b.Text = link.Text
+                b.Image = img
+                b.Checked = cmd.Checked
+                If img IsNot Nothing AndAlso (link.ButtonLook And ButtonLookFlags.Text) = 0 Then
+                    b.DisplayStyle = ToolStripItemDisplayStyle.Image
+                ElseIf img IsNot Nothing Then
+                    b.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+                Else
+                    b.DisplayStyle = ToolStripItemDisplayStyle.Text
+                End If
+                b.AutoToolTip = False
+                b.ToolTipText = If(cmd.ToolTipText <> "", cmd.ToolTipText, ItemBuilder.Plain(link.Text))
                 Items.Add(b)
             Next
-        End Sub
-
-        Private Shared Sub UpdateButton(ByVal it As ToolStripItem)
-            Dim b = TryCast(it, ToolStripButton)
-            If b Is Nothing Then Return
-            Dim link = TryCast(b.Tag, C1CommandLink)
-            If link Is Nothing OrElse link.Command Is Nothing Then Return
-            Dim cmd = link.Command
-            Dim img = cmd.GetImage()
-            b.Text = link.Text
-            b.Image = img
-            b.Checked = cmd.Checked
-            If img IsNot Nothing AndAlso (link.ButtonLook And ButtonLookFlags.Text) = 0 Then
-                b.DisplayStyle = ToolStripItemDisplayStyle.Image
-            ElseIf img IsNot Nothing Then
-                b.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-            Else
-                b.DisplayStyle = ToolStripItemDisplayStyle.Text
-            End If
-            b.AutoToolTip = False
-            b.ToolTipText = If(cmd.ToolTipText <> "", cmd.ToolTipText, ItemBuilder.Plain(link.Text))
-        End Sub
-
-        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
-            If _dirty Then RebuildItems()
-            MyBase.OnHandleCreated(e)
-        End Sub
-
-        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-            RemoveHandler CommandChanges.Changed, AddressOf OnCommandsChanged
-            MyBase.Dispose(disposing)
         End Sub
     End Class
 
@@ -621,9 +369,8 @@ Namespace C1.Win.C1Command
 
         Friend Sub Attach(ByVal control As Control)
             Dim strip As New ContextMenuStrip()
-            Dim src As Control = control
             AddHandler strip.Opening, Sub(sender As Object, e As CancelEventArgs)
-                                          ItemBuilder.FillMenu(strip.Items, CommandLinks, Function() src)
+                                          ItemBuilder.FillMenu(strip.Items, CommandLinks, Function() control)
                                           e.Cancel = (strip.Items.Count = 0)
                                       End Sub
             control.ContextMenuStrip = strip

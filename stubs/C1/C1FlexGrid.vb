@@ -66,22 +66,13 @@ Namespace C1.Win.C1FlexGrid
 
     Public Class RowColEventArgs
         Inherits EventArgs
-        Public Sub New(ByVal row As Integer, ByVal col As Integer)
-            Me.Row = row
-            Me.Col = col
-        End Sub
-        Public ReadOnly Property Row() As Integer
-        Public ReadOnly Property Col() As Integer
-        Public Property Cancel() As Boolean
     End Class
 
     Public Class ValidateEditEventArgs
         Inherits EventArgs
-        Public Sub New(ByVal row As Integer, ByVal col As Integer)
-            Me.Row = row
+        Friend Sub New(ByVal col As Integer)
             Me.Col = col
         End Sub
-        Public ReadOnly Property Row() As Integer
         Public ReadOnly Property Col() As Integer
         ''' <summary>True keeps the cell's old value.</summary>
         Public Property Cancel() As Boolean
@@ -89,46 +80,22 @@ Namespace C1.Win.C1FlexGrid
 
     Public Class KeyEditEventArgs
         Inherits EventArgs
-        Public Sub New(ByVal row As Integer, ByVal col As Integer, ByVal keyCode As Keys)
-            Me.Row = row
-            Me.Col = col
+        Friend Sub New(ByVal keyCode As Keys)
             Me.KeyCode = keyCode
         End Sub
-        Public ReadOnly Property Row() As Integer
-        Public ReadOnly Property Col() As Integer
         Public ReadOnly Property KeyCode() As Keys
-        Public Property Handled() As Boolean
     End Class
 
     Public Class KeyPressEditEventArgs
         Inherits EventArgs
-        Public Sub New(ByVal row As Integer, ByVal col As Integer, ByVal keyChar As Char)
-            Me.Row = row
-            Me.Col = col
-            Me.KeyChar = keyChar
-        End Sub
-        Public ReadOnly Property Row() As Integer
-        Public ReadOnly Property Col() As Integer
-        Public Property KeyChar() As Char
         Public Property Handled() As Boolean
     End Class
-
-    Public Delegate Sub RowColEventHandler(ByVal sender As Object, ByVal e As RowColEventArgs)
-    Public Delegate Sub ValidateEditEventHandler(ByVal sender As Object, ByVal e As ValidateEditEventArgs)
-    Public Delegate Sub KeyEditEventHandler(ByVal sender As Object, ByVal e As KeyEditEventArgs)
-    Public Delegate Sub KeyPressEditEventHandler(ByVal sender As Object, ByVal e As KeyPressEditEventArgs)
 
     ''' <summary>A named cell style. Cells given the style share it, so later changes show in
     ''' them.</summary>
     Public Class CellStyle
         Friend ReadOnly Inner As New DataGridViewCellStyle()
         Private _align As TextAlignEnum = TextAlignEnum.GeneralCenter
-
-        Friend Sub New(ByVal name As String)
-            Me.Name = name
-        End Sub
-
-        Public ReadOnly Property Name() As String
 
         Public Property ForeColor() As Color
             Get
@@ -137,15 +104,6 @@ Namespace C1.Win.C1FlexGrid
             Set(ByVal value As Color)
                 Inner.ForeColor = value
                 Inner.SelectionForeColor = value
-            End Set
-        End Property
-
-        Public Property BackColor() As Color
-            Get
-                Return Inner.BackColor
-            End Get
-            Set(ByVal value As Color)
-                Inner.BackColor = value
             End Set
         End Property
 
@@ -174,23 +132,17 @@ Namespace C1.Win.C1FlexGrid
         End Function
 
         Friend Sub CopyFrom(ByVal other As CellStyle)
-            If other Is Nothing Then Return
-            If Not other.Inner.ForeColor.IsEmpty Then ForeColor = other.ForeColor
-            If Not other.Inner.BackColor.IsEmpty Then BackColor = other.BackColor
-            TextAlign = other.TextAlign
+            Inner.ApplyStyle(other.Inner)
+            _align = other._align
         End Sub
     End Class
 
     Public Class CellStyleCollection
-        Private ReadOnly _styles As New Dictionary(Of String, CellStyle)(StringComparer.OrdinalIgnoreCase)
+        Private ReadOnly _styles As New Dictionary(Of String, CellStyle)
 
-        ''' <summary>Adds a style (or returns the one of that name).</summary>
         Public Function Add(ByVal name As String) As CellStyle
-            Dim s As CellStyle = Nothing
-            If Not _styles.TryGetValue(name, s) Then
-                s = New CellStyle(name)
-                _styles(name) = s
-            End If
+            Dim s As New CellStyle()
+            _styles(name) = s
             Return s
         End Function
 
@@ -203,18 +155,9 @@ Namespace C1.Win.C1FlexGrid
 
         Default Public ReadOnly Property Item(ByVal name As String) As CellStyle
             Get
-                Dim s As CellStyle = Nothing
-                _styles.TryGetValue(name, s)
-                Return s
+                Return _styles(name)
             End Get
         End Property
-
-        Friend Function Find(ByVal inner As DataGridViewCellStyle) As CellStyle
-            For Each s As CellStyle In _styles.Values
-                If s.Inner Is inner Then Return s
-            Next
-            Return Nothing
-        End Function
     End Class
 
     ''' <summary>A block of cells, rows r1..r2 and columns c1..c2 (grid addressing).</summary>
@@ -230,32 +173,22 @@ Namespace C1.Win.C1FlexGrid
             Me.r1 = r1 : Me.c1 = c1 : Me.r2 = r2 : Me.c2 = c2
         End Sub
 
-        ''' <summary>The style of the first cell; setting it styles every cell of the range.</summary>
-        Public Property Style() As CellStyle
-            Get
-                Return _grid.GetCellStyle(r1, c1)
-            End Get
+        ''' <summary>Styles every cell of the range.</summary>
+        Public WriteOnly Property Style() As CellStyle
             Set(ByVal value As CellStyle)
-                For r = Math.Min(r1, r2) To Math.Max(r1, r2)
-                    For c = Math.Min(c1, c2) To Math.Max(c1, c2)
-                        _grid.SetCellStyle(r, c, value)
+                For r = r1 To r2
+                    For c = c1 To c2
+                        _grid.StyleCell(r, c, value)
                     Next
                 Next
             End Set
         End Property
 
-        ''' <summary>The value of the first cell; setting it sets every cell of the range.</summary>
-        Public Property Data() As Object
+        ''' <summary>The value of the first cell.</summary>
+        Public ReadOnly Property Data() As Object
             Get
-                Return _grid.GetData(r1, c1)
+                Return _grid(r1, c1)
             End Get
-            Set(ByVal value As Object)
-                For r = Math.Min(r1, r2) To Math.Max(r1, r2)
-                    For c = Math.Min(c1, c2) To Math.Max(c1, c2)
-                        _grid.SetData(r, c, value)
-                    Next
-                Next
-            End Set
         End Property
     End Class
 
@@ -270,12 +203,9 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         ''' <summary>The header text (row 0).</summary>
-        Public Property Caption() As String
-            Get
-                Return CStr(_grid.GetData(0, _index))
-            End Get
+        Public WriteOnly Property Caption() As String
             Set(ByVal value As String)
-                _grid.SetData(0, _index, value)
+                _grid(0, _index) = value
             End Set
         End Property
 
@@ -301,16 +231,6 @@ Namespace C1.Win.C1FlexGrid
                 Return New Column(_grid, index)
             End Get
         End Property
-
-        ''' <summary>Number of columns (fixed ones included).</summary>
-        Public Property Count() As Integer
-            Get
-                Return _grid.ColumnTotal
-            End Get
-            Set(ByVal value As Integer)
-                _grid.ColumnTotal = value
-            End Set
-        End Property
     End Class
 
     Public Class RowCollection
@@ -321,12 +241,9 @@ Namespace C1.Win.C1FlexGrid
 
         ''' <summary>Number of rows including the header row 0. Setting it has no effect on a
         ''' bound grid.</summary>
-        Public Property Count() As Integer
-            Get
-                Return _grid.RowTotal
-            End Get
+        Public WriteOnly Property Count() As Integer
             Set(ByVal value As Integer)
-                _grid.RowTotal = value
+                _grid.SetRowCount(value)
             End Set
         End Property
     End Class
@@ -339,11 +256,10 @@ Namespace C1.Win.C1FlexGrid
         Private ReadOnly _styles As New CellStyleCollection()
         Private _columnInfo As String = ""
         Private _fixed As Integer
-        Private _captions As New Dictionary(Of Integer, String)
-        Private _widths As New Dictionary(Of Integer, String)
-        Private _readOnlyCols As New List(Of Integer)
+        Private ReadOnly _captions As New Dictionary(Of Integer, String)
+        Private ReadOnly _widths As New Dictionary(Of Integer, String)
+        Private ReadOnly _readOnlyCols As New List(Of Integer)
         Private ReadOnly _comboLists As New Dictionary(Of Integer, String)
-        Private _pendingRows As Integer = -1
         Private _highLight As HighLightEnum = HighLightEnum.WithFocus
         Private _extendLastCol As Boolean
         Private _revert As Boolean
@@ -354,11 +270,11 @@ Namespace C1.Win.C1FlexGrid
         Private _replacing As Boolean
         Private ReadOnly _hooked As New List(Of Control)
 
-        Public Event StartEdit As RowColEventHandler
-        Public Event AfterEdit As RowColEventHandler
-        Public Event ValidateEdit As ValidateEditEventHandler
-        Public Event KeyDownEdit As KeyEditEventHandler
-        Public Event KeyPressEdit As KeyPressEditEventHandler
+        Public Event StartEdit(ByVal sender As Object, ByVal e As RowColEventArgs)
+        Public Event AfterEdit(ByVal sender As Object, ByVal e As RowColEventArgs)
+        Public Event ValidateEdit(ByVal sender As Object, ByVal e As ValidateEditEventArgs)
+        Public Event KeyDownEdit(ByVal sender As Object, ByVal e As KeyEditEventArgs)
+        Public Event KeyPressEdit(ByVal sender As Object, ByVal e As KeyPressEditEventArgs)
 
         Public Sub New()
             _rows = New RowCollection(Me)
@@ -380,8 +296,8 @@ Namespace C1.Win.C1FlexGrid
                 Return _columnInfo
             End Get
             Set(ByVal value As String)
-                _columnInfo = If(value, "")
-                ParseColumnInfo(_columnInfo)
+                _columnInfo = value
+                ParseColumnInfo(value)
             End Set
         End Property
 
@@ -408,7 +324,6 @@ Namespace C1.Win.C1FlexGrid
             End Get
             Set(ByVal value As Boolean)
                 [ReadOnly] = Not value
-                If value Then ApplyColumnSettings()
             End Set
         End Property
 
@@ -452,20 +367,17 @@ Namespace C1.Win.C1FlexGrid
 #End Region
 
 #Region "Columns and rows"
+        ''' <summary>Reads ColumnInfo (set once, before the grid is bound) and makes its
+        ''' columns.</summary>
         Private Sub ParseColumnInfo(ByVal info As String)
-            Dim count As Integer = -1
-            _fixed = 0
-            _captions = New Dictionary(Of Integer, String)
-            _widths = New Dictionary(Of Integer, String)
-            _readOnlyCols = New List(Of Integer)
+            Dim count As Integer
             For Each part As String In info.Split(";"c)
                 Dim eq = part.IndexOf("="c)
-                If eq < 0 Then Continue For
                 Dim key = part.Substring(0, eq).Trim().ToLowerInvariant()
                 Dim val = part.Substring(eq + 1)
                 Select Case key
-                    Case "cols" : Integer.TryParse(val.Trim(), count)
-                    Case "fixed" : Integer.TryParse(val.Trim(), _fixed)
+                    Case "cols" : count = CInt(val)
+                    Case "fixed" : _fixed = CInt(val)
                     Case "captions"
                         Dim a = val.Split("|"c)
                         For i = 0 To a.Length - 1
@@ -477,68 +389,27 @@ Namespace C1.Win.C1FlexGrid
                             _widths(i) = a(i).Trim()
                         Next
                     Case "readonly"
-                        For Each s As String In val.Split("|"c, ","c)
-                            Dim n As Integer
-                            If Integer.TryParse(s.Trim(), n) Then _readOnlyCols.Add(n)
+                        For Each s As String In val.Split("|"c)
+                            _readOnlyCols.Add(CInt(s))
                         Next
                 End Select
             Next
-            If count >= 0 AndAlso DataSource Is Nothing Then
-                ColumnTotal = count
-            Else
-                ApplyColumnSettings()
-            End If
+            For i = 0 To count - 1
+                Dim c As New DataGridViewTextBoxColumn()
+                c.Name = "Col" & i
+                c.HeaderText = ""
+                MyBase.Columns.Add(c)
+            Next
         End Sub
 
-        Friend Property ColumnTotal() As Integer
-            Get
-                EnsureBound()
-                Return MyBase.Columns.Count
-            End Get
-            Set(ByVal value As Integer)
-                If DataSource IsNot Nothing Then Return
-                While MyBase.Columns.Count > value
-                    MyBase.Columns.RemoveAt(MyBase.Columns.Count - 1)
-                End While
-                While MyBase.Columns.Count < value
-                    Dim c As New DataGridViewTextBoxColumn()
-                    c.Name = "Col" & MyBase.Columns.Count
-                    c.HeaderText = ""
-                    MyBase.Columns.Add(c)
-                End While
-                If _pendingRows >= 0 AndAlso value > 0 Then
-                    Dim n = _pendingRows
-                    _pendingRows = -1
-                    RowTotal = n
-                End If
-                ApplyColumnSettings()
-            End Set
-        End Property
-
-        Friend Property RowTotal() As Integer
-            Get
-                EnsureBound()
-                Return MyBase.Rows.Count + 1
-            End Get
-            Set(ByVal value As Integer)
-                If DataSource IsNot Nothing Then Return
-                If MyBase.Columns.Count = 0 Then
-                    _pendingRows = value
-                    Return
-                End If
-                Dim n = Math.Max(0, value - 1)
-                While MyBase.Rows.Count > n
-                    MyBase.Rows.RemoveAt(MyBase.Rows.Count - 1)
-                End While
-                If MyBase.Rows.Count < n Then MyBase.Rows.Add(n - MyBase.Rows.Count)
-            End Set
-        End Property
+        Friend Sub SetRowCount(ByVal value As Integer)
+            If DataSource Is Nothing Then MyBase.Rows.Add(value - 1)
+        End Sub
 
         ''' <summary>Applies captions, widths, fixed and read-only columns to the columns that
         ''' exist.</summary>
         Private Sub ApplyColumnSettings()
             Dim n = MyBase.Columns.Count
-            Dim table = BoundTable()
             For i = 0 To n - 1
                 Dim c = MyBase.Columns(i)
                 c.SortMode = DataGridViewColumnSortMode.NotSortable
@@ -547,19 +418,14 @@ Namespace C1.Win.C1FlexGrid
                 Dim w As String = Nothing
                 Dim fill = (_extendLastCol AndAlso i = n - 1)
                 If _widths.TryGetValue(i, w) Then
-                    Dim px As Integer
                     If w = "*" Then
                         fill = True
-                    ElseIf Integer.TryParse(w, px) AndAlso px > 0 Then
-                        c.Width = px
+                    Else
+                        c.Width = CInt(w)
                     End If
                 End If
                 c.AutoSizeMode = If(fill, DataGridViewAutoSizeColumnMode.Fill, DataGridViewAutoSizeColumnMode.NotSet)
-                Dim ro = (i < _fixed) OrElse _readOnlyCols.Contains(i)
-                If Not ro AndAlso table IsNot Nothing AndAlso table.Columns.Contains(c.DataPropertyName) Then
-                    ro = table.Columns(c.DataPropertyName).ReadOnly
-                End If
-                c.ReadOnly = ro
+                c.ReadOnly = (i < _fixed) OrElse _readOnlyCols.Contains(i)
                 If i < _fixed Then
                     c.Frozen = True
                     c.DefaultCellStyle.BackColor = SystemColors.Control
@@ -598,42 +464,29 @@ Namespace C1.Win.C1FlexGrid
             EnsureBound()
         End Sub
 
-        ''' <summary>The bound DataTable (DataSource a DataSet with DataMember, or a table).</summary>
-        Private Function BoundTable() As DataTable
-            Dim ds = TryCast(DataSource, DataSet)
-            If ds IsNot Nothing AndAlso ds.Tables.Contains(DataMember) Then Return ds.Tables(DataMember)
-            Dim dt = TryCast(DataSource, DataTable)
-            If dt IsNot Nothing Then Return dt
-            Dim dv = TryCast(DataSource, DataView)
-            If dv IsNot Nothing Then Return dv.Table
-            Return Nothing
-        End Function
-
         Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
             MyBase.OnDataBindingComplete(e)
             If _replacing Then Return
             ' A new binding may put columns made by this grid (drop-down lists) first: grid column
             ' c must be table column c, so the columns are put back in the table's order.
-            Dim table = BoundTable()
-            If table IsNot Nothing Then
-                _replacing = True
-                Try
-                    For i = 0 To Math.Min(table.Columns.Count, MyBase.Columns.Count) - 1
-                        Dim name = table.Columns(i).ColumnName
-                        For j = i + 1 To MyBase.Columns.Count - 1
-                            If MyBase.Columns(i).DataPropertyName = name Then Exit For
-                            If MyBase.Columns(j).DataPropertyName = name Then
-                                Dim c = MyBase.Columns(j)
-                                MyBase.Columns.RemoveAt(j)
-                                MyBase.Columns.Insert(i, c)
-                                Exit For
-                            End If
-                        Next
+            Dim table = DirectCast(DataSource, DataSet).Tables(DataMember)
+            _replacing = True
+            Try
+                For i = 0 To Math.Min(table.Columns.Count, MyBase.Columns.Count) - 1
+                    Dim name = table.Columns(i).ColumnName
+                    For j = i + 1 To MyBase.Columns.Count - 1
+                        If MyBase.Columns(i).DataPropertyName = name Then Exit For
+                        If MyBase.Columns(j).DataPropertyName = name Then
+                            Dim c = MyBase.Columns(j)
+                            MyBase.Columns.RemoveAt(j)
+                            MyBase.Columns.Insert(i, c)
+                            Exit For
+                        End If
                     Next
-                Finally
-                    _replacing = False
-                End Try
-            End If
+                Next
+            Finally
+                _replacing = False
+            End Try
             ApplyColumnSettings()
             ' Columns made again by a new binding get their drop-down lists back.
             For Each k As Integer In New List(Of Integer)(_comboLists.Keys)
@@ -660,18 +513,14 @@ Namespace C1.Win.C1FlexGrid
         ''' <summary>Gives column col a drop-down list column (or a text column again) with the same
         ''' binding, caption, width and values.</summary>
         Private Sub ApplyComboList(ByVal col As Integer)
-            If col < 0 OrElse col >= MyBase.Columns.Count Then Return
             Dim list As String = Nothing
             _comboLists.TryGetValue(col, list)
             Dim old = MyBase.Columns(col)
-            Dim isCombo = TypeOf old Is DataGridViewComboBoxColumn
-            If list Is Nothing AndAlso Not isCombo Then Return
+            If list Is Nothing AndAlso Not TypeOf old Is DataGridViewComboBoxColumn Then Return
             Dim nc As DataGridViewColumn
             If list IsNot Nothing Then
                 Dim cc As New DataGridViewComboBoxColumn()
-                For Each s As String In list.Split("|"c)
-                    If s <> "" AndAlso Not cc.Items.Contains(s) Then cc.Items.Add(s)
-                Next
+                cc.Items.AddRange(list.Split("|"c))
                 cc.DisplayStyle = DataGridViewComboBoxDisplayStyle.ComboBox
                 nc = cc
             Else
@@ -685,13 +534,6 @@ Namespace C1.Win.C1FlexGrid
             nc.ReadOnly = old.ReadOnly
             nc.SortMode = DataGridViewColumnSortMode.NotSortable
             nc.AutoSizeMode = old.AutoSizeMode
-            ' Unbound cells lose their values with their column: keep them.
-            Dim keep As New List(Of Object)
-            If old.DataPropertyName = "" Then
-                For r = 0 To MyBase.Rows.Count - 1
-                    keep.Add(MyBase.Rows(r).Cells(col).Value)
-                Next
-            End If
             _replacing = True
             Try
                 MyBase.Columns.RemoveAt(col)
@@ -699,56 +541,28 @@ Namespace C1.Win.C1FlexGrid
             Finally
                 _replacing = False
             End Try
-            For r = 0 To keep.Count - 1
-                MyBase.Rows(r).Cells(col).Value = keep(r)
-            Next
         End Sub
 
 #End Region
 
 #Region "Data"
+        ''' <summary>The value at (row, col); row 0 gives the caption.</summary>
         Default Public Shadows Property Item(ByVal row As Integer, ByVal col As Integer) As Object
             Get
-                Return GetData(row, col)
+                If row = 0 Then Return MyBase.Columns(col).HeaderText
+                Return MyBase.Rows(row - 1).Cells(col).Value
             End Get
             Set(ByVal value As Object)
                 SetData(row, col, value)
             End Set
         End Property
 
-        ''' <summary>The value at (row, col); row 0 gives the caption. Empty bound cells give
-        ''' Nothing.</summary>
-        Public Function GetData(ByVal row As Integer, ByVal col As Integer) As Object
-            EnsureBound()
-            If row = 0 Then Return MyBase.Columns(col).HeaderText
-            Dim drow = MyBase.Rows(row - 1)
-            Dim column = MyBase.Columns(col)
-            Dim drv = TryCast(drow.DataBoundItem, DataRowView)
-            Dim v As Object
-            If drv IsNot Nothing AndAlso column.DataPropertyName <> "" Then
-                v = drv(column.DataPropertyName)
-            Else
-                v = drow.Cells(col).Value
-            End If
-            If TypeOf v Is DBNull Then Return Nothing
-            Return v
-        End Function
-
         Public Sub SetData(ByVal row As Integer, ByVal col As Integer, ByVal value As Object)
-            EnsureBound()
             If row = 0 Then
-                Dim cap = If(value Is Nothing, "", value.ToString())
-                _captions(col) = cap
-                MyBase.Columns(col).HeaderText = cap
-                Return
-            End If
-            Dim drow = MyBase.Rows(row - 1)
-            Dim column = MyBase.Columns(col)
-            Dim drv = TryCast(drow.DataBoundItem, DataRowView)
-            If drv IsNot Nothing AndAlso column.DataPropertyName <> "" Then
-                drv.Row(column.DataPropertyName) = If(value Is Nothing, DBNull.Value, value)
+                _captions(col) = CStr(value)
+                MyBase.Columns(col).HeaderText = CStr(value)
             Else
-                drow.Cells(col).Value = value
+                MyBase.Rows(row - 1).Cells(col).Value = value
             End If
         End Sub
 
@@ -760,78 +574,41 @@ Namespace C1.Win.C1FlexGrid
             Return New CellRange(Me, r1, c1, r2, c2)
         End Function
 
-        ''' <summary>Gives one cell a style (Nothing removes it); row 0 styles the caption.</summary>
-        Public Sub SetCellStyle(ByVal row As Integer, ByVal col As Integer, ByVal style As CellStyle)
-            EnsureBound()
-            Dim inner = If(style Is Nothing, Nothing, style.Inner)
+        ''' <summary>Gives one cell a style; row 0 styles the caption.</summary>
+        Friend Sub StyleCell(ByVal row As Integer, ByVal col As Integer, ByVal style As CellStyle)
             If row = 0 Then
-                MyBase.Columns(col).HeaderCell.Style = inner
+                MyBase.Columns(col).HeaderCell.Style = style.Inner
             Else
-                MyBase.Rows(row - 1).Cells(col).Style = inner
+                MyBase.Rows(row - 1).Cells(col).Style = style.Inner
             End If
         End Sub
-
-        Public Sub SetCellStyle(ByVal row As Integer, ByVal col As Integer, ByVal styleName As String)
-            SetCellStyle(row, col, _styles(styleName))
-        End Sub
-
-        Friend Function GetCellStyle(ByVal row As Integer, ByVal col As Integer) As CellStyle
-            EnsureBound()
-            Dim inner As DataGridViewCellStyle
-            If row = 0 Then
-                inner = MyBase.Columns(col).HeaderCell.Style
-            Else
-                inner = MyBase.Rows(row - 1).Cells(col).Style
-            End If
-            Return _styles.Find(inner)
-        End Function
 #End Region
 
 #Region "Cursor, selection and editing"
         ''' <summary>The current row (grid addressing), -1 when there is none.</summary>
-        Public Property Row() As Integer
+        Public ReadOnly Property Row() As Integer
             Get
                 EnsureBound()
                 If CurrentCell Is Nothing Then Return -1
                 Return CurrentCell.RowIndex + 1
             End Get
-            Set(ByVal value As Integer)
-                [Select](value, Math.Max(0, Col))
-            End Set
         End Property
 
         ''' <summary>The current column, -1 when there is none.</summary>
-        Public Property Col() As Integer
+        Public ReadOnly Property Col() As Integer
             Get
                 EnsureBound()
                 If CurrentCell Is Nothing Then Return -1
                 Return CurrentCell.ColumnIndex
             End Get
-            Set(ByVal value As Integer)
-                [Select](Math.Max(1, Row), value)
-            End Set
-        End Property
-
-        ''' <summary>The row of the selection's corner opposite the current cell.</summary>
-        Public Property RowSel() As Integer
-            Get
-                Dim s = Selection
-                Return If(Row = s.r1, s.r2, s.r1)
-            End Get
-            Set(ByVal value As Integer)
-                [Select](Row, Col, value, ColSel)
-            End Set
         End Property
 
         ''' <summary>The column of the selection's corner opposite the current cell.</summary>
-        Public Property ColSel() As Integer
+        Public ReadOnly Property ColSel() As Integer
             Get
                 Dim s = Selection
                 Return If(Col = s.c1, s.c2, s.c1)
             End Get
-            Set(ByVal value As Integer)
-                [Select](Row, Col, RowSel, value)
-            End Set
         End Property
 
         ''' <summary>The block of selected cells (r1 &lt;= r2, c1 &lt;= c2).</summary>
@@ -843,10 +620,6 @@ Namespace C1.Win.C1FlexGrid
                     r1 = Math.Min(r1, cell.RowIndex + 1) : r2 = Math.Max(r2, cell.RowIndex + 1)
                     c1 = Math.Min(c1, cell.ColumnIndex) : c2 = Math.Max(c2, cell.ColumnIndex)
                 Next
-                If r2 < 0 Then
-                    Dim r = Row, c = Col
-                    Return New CellRange(Me, r, c, r, c)
-                End If
                 Return New CellRange(Me, r1, c1, r2, c2)
             End Get
         End Property
@@ -860,16 +633,10 @@ Namespace C1.Win.C1FlexGrid
         ''' colSel).</summary>
         Public Overloads Sub [Select](ByVal row As Integer, ByVal col As Integer, ByVal rowSel As Integer, ByVal colSel As Integer)
             EnsureBound()
-            If row < 1 OrElse col < 0 OrElse row > MyBase.Rows.Count OrElse col >= MyBase.Columns.Count Then
-                CurrentCell = Nothing
-                Return
-            End If
             CurrentCell = MyBase.Rows(row - 1).Cells(col)
             ClearSelection()
-            rowSel = Math.Max(1, Math.Min(rowSel, MyBase.Rows.Count))
-            colSel = Math.Max(0, Math.Min(colSel, MyBase.Columns.Count - 1))
-            For r = Math.Min(row, rowSel) To Math.Max(row, rowSel)
-                For c = Math.Min(col, colSel) To Math.Max(col, colSel)
+            For r = row To rowSel
+                For c = col To colSel
                     MyBase.Rows(r - 1).Cells(c).Selected = True
                 Next
             Next
@@ -884,50 +651,39 @@ Namespace C1.Win.C1FlexGrid
 
         ''' <summary>Starts editing the current cell.</summary>
         Public Sub StartEditing()
-            EnsureBound()
-            If CurrentCell Is Nothing AndAlso MyBase.Rows.Count > 0 AndAlso MyBase.Columns.Count > 0 Then
-                CurrentCell = MyBase.Rows(0).Cells(0)
-            End If
-            If CurrentCell IsNot Nothing Then BeginEdit(True)
+            BeginEdit(True)
         End Sub
 
         ''' <summary>Ends editing, committing the editor's value (ValidateEdit may keep the old
         ''' one).</summary>
         Public Sub FinishEditing()
-            If Not IsCurrentCellInEditMode Then Return
-            Dim hadFocus = EditingControl IsNot Nothing AndAlso EditingControl.ContainsFocus
             EndEdit()
-            If hadFocus AndAlso Not IsCurrentCellInEditMode Then Focus()
         End Sub
 
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
-            Dim a As New RowColEventArgs(e.RowIndex + 1, e.ColumnIndex)
-            RaiseEvent StartEdit(Me, a)
-            If a.Cancel Then e.Cancel = True
-            _editOpen = Not e.Cancel
+            RaiseEvent StartEdit(Me, New RowColEventArgs())
+            _editOpen = True
             _validated = False
             _revert = False
-            _oldValue = RawValue(e.RowIndex, e.ColumnIndex)
+            _oldValue = BoundRow(e.RowIndex)(MyBase.Columns(e.ColumnIndex).DataPropertyName)
             MyBase.OnCellBeginEdit(e)
         End Sub
 
-        Private Function RawValue(ByVal index As Integer, ByVal col As Integer) As Object
-            Dim drv = TryCast(MyBase.Rows(index).DataBoundItem, DataRowView)
-            Dim name = MyBase.Columns(col).DataPropertyName
-            If drv IsNot Nothing AndAlso name <> "" Then Return drv.Row(name)
-            Return MyBase.Rows(index).Cells(col).Value
+        ''' <summary>The table row behind a grid row (only the bound input grids are edited).</summary>
+        Private Function BoundRow(ByVal index As Integer) As DataRow
+            Return DirectCast(MyBase.Rows(index).DataBoundItem, DataRowView).Row
         End Function
 
-        Private Sub RaiseValidateEdit(ByVal index As Integer, ByVal col As Integer)
+        Private Sub RaiseValidateEdit(ByVal col As Integer)
             If _validated Then Return
             _validated = True
-            Dim a As New ValidateEditEventArgs(index + 1, col)
+            Dim a As New ValidateEditEventArgs(col)
             RaiseEvent ValidateEdit(Me, a)
             If a.Cancel Then _revert = True
         End Sub
 
         Protected Overrides Sub OnCellValidating(ByVal e As DataGridViewCellValidatingEventArgs)
-            If IsCurrentCellInEditMode AndAlso e.RowIndex >= 0 Then RaiseValidateEdit(e.RowIndex, e.ColumnIndex)
+            If IsCurrentCellInEditMode AndAlso e.RowIndex >= 0 Then RaiseValidateEdit(e.ColumnIndex)
             MyBase.OnCellValidating(e)
         End Sub
 
@@ -940,7 +696,7 @@ Namespace C1.Win.C1FlexGrid
             If (e.Context And DataGridViewDataErrorContexts.Commit) = 0 OrElse Not IsCurrentCellInEditMode OrElse _inError Then Return
             _inError = True
             Try
-                RaiseValidateEdit(e.RowIndex, e.ColumnIndex)
+                RaiseValidateEdit(e.ColumnIndex)
                 _revert = True
                 e.Cancel = False
                 Dim hadFocus = EditingControl IsNot Nothing AndAlso EditingControl.ContainsFocus
@@ -958,22 +714,18 @@ Namespace C1.Win.C1FlexGrid
             ' ValidateEdit cancelled (or the text did not fit): the old value goes back.
             If _revert Then
                 _revert = False
-                Dim drv = TryCast(MyBase.Rows(e.RowIndex).DataBoundItem, DataRowView)
+                Dim row = BoundRow(e.RowIndex)
                 Dim name = MyBase.Columns(e.ColumnIndex).DataPropertyName
-                If drv IsNot Nothing AndAlso name <> "" Then
-                    If Not Object.Equals(drv.Row(name), _oldValue) Then drv.Row(name) = _oldValue
-                Else
-                    MyBase.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = _oldValue
-                End If
+                If Not Object.Equals(row(name), _oldValue) Then row(name) = _oldValue
             End If
             _editOpen = False
             MyBase.OnCellEndEdit(e)
-            RaiseEvent AfterEdit(Me, New RowColEventArgs(e.RowIndex + 1, e.ColumnIndex))
+            RaiseEvent AfterEdit(Me, New RowColEventArgs())
         End Sub
 
         Protected Overrides Sub OnEditingControlShowing(ByVal e As DataGridViewEditingControlShowingEventArgs)
             MyBase.OnEditingControlShowing(e)
-            If e.Control IsNot Nothing AndAlso Not _hooked.Contains(e.Control) Then
+            If Not _hooked.Contains(e.Control) Then
                 _hooked.Add(e.Control)
                 AddHandler e.Control.KeyDown, AddressOf OnEditorKeyDown
                 AddHandler e.Control.KeyPress, AddressOf OnEditorKeyPress
@@ -981,21 +733,14 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Private Sub OnEditorKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-            If Not IsCurrentCellInEditMode Then Return
-            Dim a As New KeyEditEventArgs(Row, Col, e.KeyCode)
-            RaiseEvent KeyDownEdit(Me, a)
-            If a.Handled Then e.Handled = True
+            If IsCurrentCellInEditMode Then RaiseEvent KeyDownEdit(Me, New KeyEditEventArgs(e.KeyCode))
         End Sub
 
         Private Sub OnEditorKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
             If Not IsCurrentCellInEditMode Then Return
-            Dim a As New KeyPressEditEventArgs(Row, Col, e.KeyChar)
+            Dim a As New KeyPressEditEventArgs()
             RaiseEvent KeyPressEdit(Me, a)
-            If a.Handled Then
-                e.Handled = True
-            ElseIf a.KeyChar <> e.KeyChar Then
-                e.KeyChar = a.KeyChar
-            End If
+            If a.Handled Then e.Handled = True
         End Sub
 #End Region
 

@@ -5,15 +5,12 @@
 Namespace Microsoft.Office.Interop.Excel
 
     ''' <summary>
-    ''' The Excel program as the export sees it. There is no program to show, so Visible is only
-    ''' kept and Quit only forgets the workbooks.
+    ''' The Excel program as the export sees it. There is no program to show, so Visible and
+    ''' DisplayAlerts are only kept and Quit does nothing.
     ''' </summary>
     Public Class Application
 
         Private ReadOnly _workbooks As New Workbooks()
-
-        Public Sub New()
-        End Sub
 
         ''' <summary>Kept as given; the stand-in never asks anything.</summary>
         Public Property DisplayAlerts As Boolean = True
@@ -27,9 +24,8 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        ''' <summary>Ends this "instance": its open workbooks are dropped. Saved files stay.</summary>
+        ''' <summary>Ends this "instance". Saved files stay.</summary>
         Public Sub Quit()
-            _workbooks.Clear()
         End Sub
 
     End Class
@@ -37,21 +33,13 @@ Namespace Microsoft.Office.Interop.Excel
     ''' <summary>The open workbooks of an Application.</summary>
     Public Class Workbooks
 
-        Private ReadOnly _books As New List(Of Workbook)()
-
         Friend Sub New()
         End Sub
 
         ''' <summary>Opens a new workbook with three sheets, Sheet1 to Sheet3.</summary>
         Public Function Add() As Workbook
-            Dim book As New Workbook()
-            _books.Add(book)
-            Return book
+            Return New Workbook()
         End Function
-
-        Friend Sub Clear()
-            _books.Clear()
-        End Sub
 
     End Class
 

@@ -5,8 +5,8 @@
 Namespace Microsoft.Office.Interop.Excel
 
     ''' <summary>
-    ''' Either one cell of a sheet or all of its rows (Worksheet.Rows). Cells(row, column) counts
-    ''' from the range's top left cell, 1-based.
+    ''' Either one cell of a sheet or all of its rows (Worksheet.Rows), whose Cells(row, column)
+    ''' are the sheet's cells, 1-based.
     ''' </summary>
     Public Class Range
 
@@ -29,40 +29,26 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         ''' <summary>
-        ''' Get: the cell at (row, column) of this range, as a Range. Set: that cell's value, as
+        ''' Get: the cell at (row, column) of the sheet, as a Range. Set: that cell's value, as
         ''' Excel does for `Cells(row, column) = x`.
         ''' </summary>
         Default Public Property Item(RowIndex As Integer, ColumnIndex As Integer) As Object
             Get
-                Return CellAt(RowIndex, ColumnIndex)
+                Return New Range(_sheet, RowIndex, ColumnIndex)
             End Get
             Set(value As Object)
-                CellAt(RowIndex, ColumnIndex).Value = value
+                Dim cell As New Range(_sheet, RowIndex, ColumnIndex)
+                cell.Value = value
             End Set
         End Property
 
-        Private Function CellAt(rowIndex As Integer, columnIndex As Integer) As Range
-            Dim r As Integer = Math.Max(_row, 1) + rowIndex - 1
-            Dim c As Integer = Math.Max(_column, 1) + columnIndex - 1
-            If r < 1 OrElse r > Worksheet.MaxRows Then Throw New ArgumentOutOfRangeException(NameOf(rowIndex), rowIndex, "The row is outside the sheet.")
-            If c < 1 OrElse c > Worksheet.MaxColumns Then Throw New ArgumentOutOfRangeException(NameOf(columnIndex), columnIndex, "The column is outside the sheet.")
-            Return New Range(_sheet, r, c)
-        End Function
-
         ''' <summary>
-        ''' The cell's value as given: text stays text (but numeric text becomes a number), numbers stay numbers (any numeric type is
-        ''' kept as Double, as Excel holds numbers), Boolean and Date stay so. Nothing, DBNull or ""
-        ''' leave the cell empty; reading an empty cell gives Nothing. A Range given as the value
-        ''' gives its value. Other objects are kept as their text.
+        ''' The cell's value: text stays text (but numeric text becomes a number), numbers are kept
+        ''' as Double, as Excel holds numbers. Nothing, DBNull or "" leave the cell empty.
         ''' </summary>
-        Public Property Value As Object
-            Get
-                Dim v As Object = Nothing
-                _sheet.CellValues.TryGetValue(Key(), v)
-                Return v
-            End Get
+        Public WriteOnly Property Value As Object
             Set(value As Object)
-                Dim k As Long = Key()
+                Dim k As Long = (CLng(_row) << 20) Or _column
                 Dim v As Object = Normalize(value)
                 If v Is Nothing Then
                     _sheet.CellValues.Remove(k)
@@ -73,39 +59,20 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         ''' <summary>Makes this cell the sheet's selected cell, where Paste puts a picture.</summary>
-        Public Function [Select]() As Object
-            Key()
-            _sheet.CheckInBook()
+        Public Sub [Select]()
             _sheet.SelectedRow = _row
             _sheet.SelectedColumn = _column
-            Return True
-        End Function
-
-        Private Function Key() As Long
-            If _row = 0 Then Throw New NotSupportedException("This stand-in reads, writes and selects single cells only.")
-            Return (CLng(_row) << 20) Or _column
-        End Function
+        End Sub
 
         Private Shared Function Normalize(value As Object) As Object
-            If TypeOf value Is Range Then value = DirectCast(value, Range).Value
             If value Is Nothing OrElse TypeOf value Is DBNull Then Return Nothing
-            Select Case Type.GetTypeCode(value.GetType())
-                Case TypeCode.String
-                    ' As Excel does, text that reads as a number in the current culture becomes one.
-                    Dim d As Double
-                    If Double.TryParse(CStr(value), Globalization.NumberStyles.Float, Globalization.CultureInfo.CurrentCulture, d) Then Return d
-                    Return If(CStr(value) = "", Nothing, value)
-                Case TypeCode.Char
-                    Return CStr(value)
-                Case TypeCode.Boolean, TypeCode.DateTime
-                    Return value
-                Case TypeCode.Byte, TypeCode.SByte, TypeCode.Int16, TypeCode.UInt16, TypeCode.Int32, TypeCode.UInt32,
-                     TypeCode.Int64, TypeCode.UInt64, TypeCode.Single, TypeCode.Double, TypeCode.Decimal
-                    Return Convert.ToDouble(value, Globalization.CultureInfo.InvariantCulture)
-                Case Else
-                    If TypeOf value Is TimeSpan Then Return value
-                    Return value.ToString()
-            End Select
+            If TypeOf value Is String Then
+                ' As Excel does, text that reads as a number in the current culture becomes one.
+                Dim d As Double
+                If Double.TryParse(CStr(value), Globalization.NumberStyles.Float, Globalization.CultureInfo.CurrentCulture, d) Then Return d
+                Return If(CStr(value) = "", Nothing, value)
+            End If
+            Return Convert.ToDouble(value, Globalization.CultureInfo.InvariantCulture)
         End Function
 
     End Class

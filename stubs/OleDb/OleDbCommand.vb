@@ -12,15 +12,9 @@ Imports Mono.Data.Sqlite
 Namespace OleDb
 
     Public NotInheritable Class OleDbCommand
-        Implements IDisposable
-
         Private ReadOnly _parameters As New OleDbParameterCollection()
 
         Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal cmdText As String)
-            CommandText = cmdText
         End Sub
 
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
@@ -52,49 +46,26 @@ Namespace OleDb
             End Using
         End Function
 
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
-
         ''' <summary>An SQLite command with the same text and the parameters in the order added.</summary>
         Friend Function ToSqlite() As SqliteCommand
-            If Connection Is Nothing Then
-                Throw New InvalidOperationException("The command has no connection.")
-            End If
             Dim cmd As New SqliteCommand(CommandText, Connection.Inner)
-            For Each p In _parameters.Items
-                cmd.Parameters.Add(New SqliteParameter() With {.Value = If(p.Value, DBNull.Value)})
+            For Each value In _parameters.Values
+                cmd.Parameters.Add(New SqliteParameter() With {.Value = If(value, DBNull.Value)})
             Next
             Return cmd
         End Function
     End Class
 
-    Public NotInheritable Class OleDbParameter
-        Public Property ParameterName As String
-        Public Property Value As Object
-
-        Public Sub New(ByVal name As String, ByVal value As Object)
-            ParameterName = name
-            Me.Value = value
-        End Sub
-    End Class
-
+    ''' <summary>The values of a command's parameters, in the order added; their names are not used.</summary>
     Public NotInheritable Class OleDbParameterCollection
-        Friend ReadOnly Items As New List(Of OleDbParameter)
+        Friend ReadOnly Values As New List(Of Object)
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Items.Count
-            End Get
-        End Property
-
-        Public Function AddWithValue(ByVal parameterName As String, ByVal value As Object) As OleDbParameter
-            Dim p As New OleDbParameter(parameterName, value)
-            Items.Add(p)
-            Return p
-        End Function
+        Public Sub AddWithValue(ByVal parameterName As String, ByVal value As Object)
+            Values.Add(value)
+        End Sub
 
         Public Sub Clear()
-            Items.Clear()
+            Values.Clear()
         End Sub
     End Class
 

@@ -12,8 +12,6 @@ Imports Mono.Data.Sqlite
 Namespace OleDb
 
     Public NotInheritable Class OleDbDataAdapter
-        Implements IDisposable
-
         Private ReadOnly _selectCommand As OleDbCommand
 
         Public Sub New(ByVal selectCommandText As String, ByVal selectConnection As OleDbConnection)
@@ -28,9 +26,6 @@ Namespace OleDb
                 End Using
             End Using
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
 End Namespace
