@@ -202,7 +202,7 @@ Partial Public Class Form1
                     gx.Add(sorted(i)) : gy.Add(hazen(i))
                 End If
             Next
-            If gx.Count = 0 And ssdlist.Count > 1 Then Continue For
+            If gx.Count = 0 Then Continue For
             Dim s As ChartDataSeries = ssdlist.AddNewSeries()
             setSeries(s, gx.ToArray(), gy.ToArray())
             s.LineStyle.Pattern = LinePatternEnum.None

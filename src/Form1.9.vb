@@ -48,7 +48,7 @@ Partial Public Class Form1
 
         ComboBox1.Text = "Enter a unit"
         ComboBox4.Text = "Enter a unit"
-        ComboBox2.Text = "Enter a unit"
+        ComboBox2.Text = "Enter a type"
         ' donot is true only while this code unchecks the box, so a handler can tell the reset
         ' apart from a user click.
         donot = True
@@ -410,7 +410,6 @@ save_err:
         Else
             decim = False
         End If
-        If e.KeyCode = Keys.Delete Then clearCells()
     End Sub
 
     Private Sub fg_expdata_KeyDownEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.KeyEditEventArgs) Handles fg_expdata.KeyDownEdit, fg_inputtoxdata.KeyDownEdit
