@@ -186,19 +186,15 @@ Partial Public Class Form1
         End While
         Dim order() As Integer = Enumerable.Range(0, n).ToArray()
         Array.Sort(CType(x.Clone(), Double()), order)
-        Dim groups As New List(Of String)
-        If actlabel = True Then
-            For Each lr As DataRow In Projdat.Tables(2).Select("Label is not null", "Row")
-                groups.Add(lr("Label"))
-            Next
-        End If
+        Dim groups As New List(Of DataRow)
+        If actlabel = True Then groups.AddRange(Projdat.Tables(2).Select("Label is not null", "Row"))
+        Dim names As List(Of String) = groups.Select(Function(r) CStr(r("Label"))).ToList()
         groups.Add(Nothing)
-        For Each g As String In groups
+        For Each g As DataRow In groups
             Dim gx As New List(Of Double), gy As New List(Of Double)
             For i = 0 To n - 1
-                Dim lbl As Object = toxrows(order(i))("Column3")
-                Dim other As Boolean = IsDBNull(lbl) OrElse Not groups.Contains(CStr(lbl))
-                If (g Is Nothing And other) Or (g IsNot Nothing AndAlso Not IsDBNull(lbl) AndAlso CStr(lbl) = g) Then
+                Dim lbl As String = If(IsDBNull(toxrows(order(i))("Column3")), Nothing, CStr(toxrows(order(i))("Column3")))
+                If If(g Is Nothing, Not names.Contains(lbl), lbl = g("Label")) Then
                     gx.Add(sorted(i)) : gy.Add(hazen(i))
                 End If
             Next
@@ -208,11 +204,10 @@ Partial Public Class Form1
             s.LineStyle.Pattern = LinePatternEnum.None
             s.SymbolStyle.Shape = SymbolShapeEnum.Dot
             s.SymbolStyle.Color = Color.Blue
-            s.Label = If(g Is Nothing, If(actlabel, "Other", "Toxicity data"), g)
+            s.Label = If(g Is Nothing, If(actlabel, "Other", "Toxicity data"), g("Label"))
             If g IsNot Nothing Then
-                Dim lr As DataRow = Projdat.Tables(2).Select("Label = '" & g.Replace("'", "''") & "'")(0)
-                If Not IsDBNull(lr("Color")) Then s.SymbolStyle.Color = Color.FromName(lr("Color"))
-                If Not IsDBNull(lr("Symbol")) Then s.SymbolStyle.Shape = [Enum].Parse(GetType(SymbolShapeEnum), lr("Symbol"))
+                If Not IsDBNull(g("Color")) Then s.SymbolStyle.Color = Color.FromName(g("Color"))
+                If Not IsDBNull(g("Symbol")) Then s.SymbolStyle.Shape = [Enum].Parse(GetType(SymbolShapeEnum), g("Symbol"))
             End If
         Next
 
