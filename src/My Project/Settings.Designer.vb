@@ -61,15 +61,12 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(),
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("2.3")>
-        Public Property version() As String
+        Public ReadOnly Property version() As String
             Get
                 Return CType(Me("version"), String)
             End Get
-            Set(ByVal value As String)
-                Me("version") = value
-            End Set
         End Property
     End Class
 
