@@ -520,7 +520,7 @@ ErrH:
                     C1Chart4.ChartArea.AxisX.AutoMin = True
                     C1Chart4.ChartArea.AxisX.AutoMax = True
                     JPC_xmin = "auto"
-                    JPC_ymin = "auto"
+                    JPC_xmax = "auto"
                 Else
                     C1Chart4.ChartArea.AxisX.Min = axisprops.TextBox1.Text
                     C1Chart4.ChartArea.AxisX.Max = axisprops.TextBox2.Text
