@@ -99,6 +99,16 @@ Partial Public Class Form1
         outputnode.ForeColor = Color.Gray
         output = False
         full = False
+
+        ' The preview shows the log values at their plotting positions.
+        Dim x(n - 1), hazen(n - 1) As Double
+        For i = 0 To n - 1
+            x(i) = Math.Log10(toxrows(i)("Column2"))
+            hazen(i) = (i + 0.5) / n
+        Next
+        Dim sorted() As Double = CType(x.Clone(), Double())
+        Array.Sort(sorted)
+        setSeries(C1Chart1.ChartGroups.Group0.ChartData.SeriesList(0), sorted, hazen)
         If n < 2 Then
             Timer1.Start()
             StatusBarPanel1.Text = "Please enter at least two toxicity values to calculate results"
@@ -109,22 +119,14 @@ Partial Public Class Form1
             StatusBarPanel1.Text = "The small sample method takes at most 10 toxicity values"
             Exit Sub
         End If
+        If CheckBox1.Checked = True And Not IsNumeric(TextBox7.Text) Then
+            Timer1.Start()
+            StatusBarPanel1.Text = "Please enter a standard deviation for the small sample method"
+            Exit Sub
+        End If
 
-        Dim x(n - 1) As Double
-        For i = 0 To n - 1
-            x(i) = Math.Log10(toxrows(i)("Column2"))
-        Next
         Dim mean, sd As Double
         meanSd(x, mean, sd)
-        Dim sorted() As Double = CType(x.Clone(), Double())
-        Array.Sort(sorted)
-
-        ' The preview shows the log values at their plotting positions.
-        Dim hazen(n - 1) As Double
-        For i = 0 To n - 1
-            hazen(i) = (i + 0.5) / n
-        Next
-        setSeries(C1Chart1.ChartGroups.Group0.ChartData.SeriesList(0), sorted, hazen)
 
         If CheckBox1.Checked = True Then
             smallSample(mean, n)
@@ -235,14 +237,16 @@ Partial Public Class Form1
         outputnode.Nodes.Add("SSD graph").Tag = Panel6
         outputnode.Nodes.Add("Histogram").Tag = Panel9
 
-        ' Fraction affected at the single PEC.
+        ' Fraction affected at the single PEC; without one the grid stays empty.
+        TextBox2.Text = ""
+        Label42.Visible = False
+        For i = 1 To 3
+            C1FlexGrid11(i, 1) = Nothing
+        Next
         If TextBox1.Text <> "" Then
             Dim k As Double = (Math.Log10(CDbl(TextBox1.Text)) - mean) / sd
             TextBox2.Text = Math.Round(k, 4)
             Label42.Visible = Math.Abs(k) > 5
-            For i = 1 To 3
-                C1FlexGrid11(i, 1) = Nothing
-            Next
             If Math.Abs(k) <= 5 Then
                 C1FlexGrid11(1, 1) = Math.Round(pafAt(p5, k), 4)
                 C1FlexGrid11(2, 1) = Math.Round(pafAt(p50, k), 4)
@@ -283,6 +287,13 @@ Partial Public Class Form1
             stat_ad_exp.Text = Math.Round(dbl_AD_exp, 4) : n_ad_exp.Text = ex.Length
             Calcdat.Tables("GOF_exp").Clear()
             Calcdat.Tables("GOF_exp").Rows.Add(dbl_AD_exp)
+        Else
+            For i = 1 To 4
+                If i < 4 Then C1FlexGrid12(i, 1) = Nothing
+                C1FlexGrid13(i, 2) = Nothing
+            Next
+            stat_ad_exp.Text = ""
+            n_ad_exp.Text = ""
         End If
         If full Or TextBox1.Text <> "" Then outputnode.Nodes.Add("Fraction affected").Tag = Panel8
         If full Then outputnode.Nodes.Add("Joint probability curve").Tag = Panel10
@@ -478,11 +489,16 @@ Partial Public Class Form1
         Save(True)
     End Sub
 
-    ''' <summary>The input grid on view and its table, or Nothing while an output panel shows.</summary>
+    ''' <summary>
+    ''' The input grid on view, with an open edit ended, and its table, or Nothing while an output
+    ''' panel shows.
+    ''' </summary>
     Private Function gridInView(ByRef tbl As DataTable) As C1FlexGrid
-        If pnl_inptox.Visible Then tbl = Projdat.Tables(0) : Return fg_inputtoxdata
-        If pnl_envconc.Visible Then tbl = Projdat.Tables(1) : Return fg_expdata
-        Return Nothing
+        Dim fg As C1FlexGrid = Nothing
+        If pnl_inptox.Visible Then tbl = Projdat.Tables(0) : fg = fg_inputtoxdata
+        If pnl_envconc.Visible Then tbl = Projdat.Tables(1) : fg = fg_expdata
+        If fg IsNot Nothing Then fg.FinishEditing()
+        Return fg
     End Function
 
     ''' <summary>Input changes clear the output, as an edit in the grids does.</summary>
@@ -533,13 +549,16 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Pastes lines of tab-separated cells, as copied from a spreadsheet, from the current cell
-    ''' on. Values that are not positive numbers are left out, with the status bar message.
+    ''' on. Values that are not positive numbers, or hold the other decimal separator, are left out,
+    ''' with the status bar message.
     ''' </summary>
     Private Sub C1Command14_Click(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command14.Click
         Dim tbl As DataTable = Nothing
         Dim fg As C1FlexGrid = gridInView(tbl)
         If fg Is Nothing OrElse Not Clipboard.ContainsText() OrElse Not inputChanging() Then Exit Sub
         paste = True
+        ' The separator that typing refuses (see ValidateEdit) is refused here too.
+        Dim foreign As String = If(Mid(1.1.ToString, 2, 1) = ",", ".", ",")
         Dim lines() As String = Clipboard.GetText().Replace(vbCr, "").TrimEnd(vbLf).Split(vbLf)
         For i = 0 To lines.Length - 1
             Dim cells() As String = lines(i).Split(vbTab)
@@ -552,6 +571,9 @@ Partial Public Class Form1
                     tbl.Rows(r)(c) = DBNull.Value
                 ElseIf c > 1 Then
                     tbl.Rows(r)(c) = cell
+                ElseIf cell.Contains(foreign) Then
+                    Timer1.Start()
+                    StatusBarPanel1.Text = "Please use the decimal seperator as specified by your regional settings."
                 ElseIf IsNumeric(cell) AndAlso CDbl(cell) > 0 Then
                     tbl.Rows(r)(c) = CDbl(cell)
                 Else

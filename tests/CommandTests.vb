@@ -143,11 +143,14 @@ Public Class CommandTests
 
     <Test>
     Public Sub PasteFillsRowsAndCutMovesThem()
-        Clipboard.SetText("1.5" & vbCrLf & "2.5" & vbCrLf & "3.5" & vbCrLf)
+        Clipboard.SetText("1.5" & vbCrLf & "2.5" & vbCrLf & "3.5" & vbCrLf & "4,5" & vbCrLf)
         f.fg_inputtoxdata.Select(1, 1)
+        f.fg_inputtoxdata.StartEditing()
         f.C1Command14.PerformClick()
+        f.fg_inputtoxdata.FinishEditing()
         Dim values = Function() f.Projdat.Tables(0).Rows.Cast(Of DataRow)().Take(12).Select(Function(r) r(1)).ToArray()
         Assert.AreEqual({1.5, 2.5, 3.5, DBNull.Value}, values().Take(4).ToArray())
+        StringAssert.Contains("decimal seperator", f.StatusBar1.Panels(2).Text)
         f.fg_inputtoxdata.Select(1, 1, 3, 1)
         f.C1Command12.PerformClick()
         Assert.AreEqual("1.5" & vbCrLf & "2.5" & vbCrLf & "3.5" & vbCrLf, Clipboard.GetText())

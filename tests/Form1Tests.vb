@@ -65,6 +65,11 @@ Public Class Form1Tests
         Assert.That(Cell(f.C1FlexGrid12, 1, 3), [Is].EqualTo({-1.7289, 0.4875, 0.0601}).Within(0.0001))
         Assert.AreEqual(101, f.C1Chart4.ChartGroups.Group0.ChartData.SeriesList(0).X.Length)
         Assert.AreEqual({"Fraction affected", "Joint probability curve"}, f.TreeView1.Nodes(0).Nodes(1).Nodes.Cast(Of TreeNode)().Skip(4).Select(Function(n) n.Text).ToArray())
+        f.Projdat.Tables(1).Clear()
+        f.TextBox1.Text = "3"
+        f.C1Command18.PerformClick()
+        Assert.IsNull(f.C1FlexGrid12(3, 1))
+        Assert.AreEqual("", f.stat_ad_exp.Text)
     End Sub
 
     <Test>
@@ -75,6 +80,10 @@ Public Class Form1Tests
         Assert.AreEqual(-1.05, CDbl(f.TextBox2.Text), 0.0001)
         Assert.That(Cell(f.C1FlexGrid11, 1, 3), [Is].EqualTo({4.822, 15.6947, 35.6767}).Within(0.0002))
         Assert.IsFalse(f.Label42.Visible)
+        f.TextBox1.Text = ""
+        f.C1Command18.PerformClick()
+        Assert.AreEqual("", f.TextBox2.Text)
+        Assert.IsNull(f.C1FlexGrid11(2, 1))
         f.TextBox1.Text = "0.000001"
         f.C1Command18.PerformClick()
         f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(1).Nodes(4)
@@ -87,6 +96,9 @@ Public Class Form1Tests
         Toxicity(f, ten)
         f.CheckBox1.Checked = True
         Assert.IsTrue(f.TextBox7.Enabled And f.ComboBox5.Enabled)
+        f.C1Command18.PerformClick()
+        Assert.AreEqual(0, f.TreeView1.Nodes(0).Nodes(1).Nodes.Count)
+        StringAssert.Contains("standard deviation", f.StatusBar1.Panels(2).Text)
         f.ComboBox5.SelectedIndex = 1
         Assert.AreEqual("0.46", f.TextBox7.Text)
         f.C1Command18.PerformClick()
@@ -97,9 +109,14 @@ Public Class Form1Tests
 
     <Test>
     Public Sub OneValueLeavesTheOutputEmpty()
-        Toxicity(f, {5})
+        Toxicity(f, ten)
+        f.C1Command18.PerformClick()
+        For i = 1 To 9
+            f.Projdat.Tables(0).Rows(i)(1) = DBNull.Value
+        Next
         f.C1Command18.PerformClick()
         Assert.AreEqual(0, f.TreeView1.Nodes(0).Nodes(1).Nodes.Count)
         StringAssert.Contains("at least two", f.StatusBar1.Panels(2).Text)
+        Assert.AreEqual(1, f.C1Chart1.ChartGroups.Group0.ChartData.SeriesList(0).X.Length)
     End Sub
 End Class
