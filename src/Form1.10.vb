@@ -447,6 +447,7 @@ Partial Public Class Form1
         For Each p As Panel In New Panel() {pnl_inptox, pnl_envconc, Panel4, pnl_stats, Panel6, Panel9, Panel8, Panel10, Panel11}
             p.Visible = p Is show
         Next
+        show.PerformLayout()
     End Sub
 
     Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
