@@ -18,6 +18,7 @@ Partial Public Class Form1
     ''' files become a new unsaved project, and XML files replace the data set and the settings.
     ''' </summary>
     Private Sub Open(Optional ByVal file As String = "")
+        Dim tr As StreamReader = Nothing, fs As System.IO.FileStream = Nothing
         Try
             Dim openfile As String
 
@@ -30,12 +31,14 @@ Partial Public Class Form1
                 Else : diagOpen.InitialDirectory = ""
                 End If
                 If diagOpen.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+                    diagOpen.Dispose()
                     Return
                 Else
                     ' Only a file picked in the dialog asks before clearing the output. A path
                     ' passed in loads without asking and leaves the output as it is.
                     If output = True Then
                         If MsgBox("Opening this file will clear the current output, do you want to continue", MsgBoxStyle.YesNo, "Opening existing file") = MsgBoxResult.No Then
+                            diagOpen.Dispose()
                             Return
                         Else : Me.outputnode.Nodes.Clear() : outputnode.ForeColor = Color.Gray : output = False
                         End If
@@ -48,7 +51,7 @@ Partial Public Class Form1
 
             TreeView1.SelectedNode = TreeView1.Nodes(0).Nodes(0).Nodes(0)
             Projdat.Clear()
-            Dim tr As New StreamReader(openfile)
+            tr = New StreamReader(openfile)
             Dim row As String
 
             row = tr.ReadLine
@@ -75,7 +78,8 @@ Partial Public Class Form1
                 Do Until Not IsNumeric(Strings.Left(LTrim(row), 1)) Or row Is Nothing
                     If IsNumeric(LTrim(row)) Then
                         ' Values are written by index into rows that must already exist. More data
-                        ' lines than rows throws, and the load ends in the generic error message.
+                        ' lines than rows throws, and the load ends in the generic error message
+                        ' with a new empty project.
                         Projdat.Tables(0).Rows(n).Item(1) = LTrim(row.Replace(".", deci))
                     Else
                         ' Only the text before the first space is kept, and the space comes with
@@ -138,7 +142,7 @@ eind:           If prName <> "NEW" Then
             End If
 
             'Reading a new style, XML file
-            Dim fs As New System.IO.FileStream(openfile, FileMode.Open)
+            fs = New System.IO.FileStream(openfile, FileMode.Open, FileAccess.Read)
             Dim r As New XmlTextReader(fs)
             ' Stops the reader from fetching external DTDs or entities named in the file.
             r.XmlResolver = Nothing
@@ -270,9 +274,12 @@ eind:           If prName <> "NEW" Then
             edited = False
             Exit Sub
         Catch ex As Exception
-            ' Every failure ends here with one message, and by then Projdat may already be cleared
-            ' or partly filled.
+            ' Every failure ends here with one message. The file is let go, and the data set, which
+            ' may already be cleared or partly filled, becomes a new unsaved project.
+            If tr IsNot Nothing Then tr.Close()
+            If fs IsNot Nothing Then fs.Close()
             MsgBox("An error occurred while opening the file", , "Error opening file!")
+            NewProject(True)
             Exit Sub
         End Try
     End Sub

@@ -454,8 +454,8 @@ ErrH:
             axisprops.TextBox5.Text = C1Chart2.ChartArea.AxisY.Max
             axisprops.TextBox3.Text = C1Chart2.ChartArea.AxisY.UnitMajor
             axisprops.ShowDialog()
-            ' The chart is updated directly and the same text is stored in the settings, so
-            ' refreshprefs reapplies it later.
+            ' The chart is updated directly and the same value is stored in the settings with a "."
+            ' decimal point, so refreshprefs reapplies it later under en-US.
             If axisprops.DialogResult = Windows.Forms.DialogResult.OK Then
                 If axisprops.CheckBox1.Checked = True Then
                     C1Chart2.ChartArea.AxisX.AutoMin = True
@@ -465,15 +465,15 @@ ErrH:
                 Else
                     C1Chart2.ChartArea.AxisX.Min = axisprops.TextBox1.Text
                     C1Chart2.ChartArea.AxisX.Max = axisprops.TextBox2.Text
-                    SSD_xmin = axisprops.TextBox1.Text
-                    SSD_xmax = axisprops.TextBox2.Text
+                    SSD_xmin = CDbl(axisprops.TextBox1.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    SSD_xmax = CDbl(axisprops.TextBox2.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 End If
                 If axisprops.CheckBox2.Checked = True Then
                     C1Chart2.ChartArea.AxisX.AutoMajor = True
                     SSD_xspacing = "auto"
                 Else
                     C1Chart2.ChartArea.AxisX.UnitMajor = axisprops.TextBox4.Text
-                    SSD_xspacing = axisprops.TextBox4.Text
+                    SSD_xspacing = CDbl(axisprops.TextBox4.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 End If
                 If axisprops.CheckBox4.Checked = True Then
                     C1Chart2.ChartArea.AxisY.AutoMin = True
@@ -483,15 +483,15 @@ ErrH:
                 Else
                     C1Chart2.ChartArea.AxisY.Min = axisprops.TextBox6.Text
                     C1Chart2.ChartArea.AxisY.Max = axisprops.TextBox5.Text
-                    SSD_ymin = axisprops.TextBox6.Text
-                    SSD_ymax = axisprops.TextBox5.Text
+                    SSD_ymin = CDbl(axisprops.TextBox6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    SSD_ymax = CDbl(axisprops.TextBox5.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 End If
                 If axisprops.CheckBox3.Checked = True Then
                     C1Chart2.ChartArea.AxisY.AutoMajor = True
                     SSD_yspacing = "auto"
                 Else
                     C1Chart2.ChartArea.AxisY.UnitMajor = axisprops.TextBox3.Text
-                    SSD_yspacing = axisprops.TextBox3.Text
+                    SSD_yspacing = CDbl(axisprops.TextBox3.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 End If
             End If
         ElseIf e.ContextInfo.Source.Name = "C1Chart4" Then
@@ -524,15 +524,15 @@ ErrH:
                 Else
                     C1Chart4.ChartArea.AxisX.Min = axisprops.TextBox1.Text
                     C1Chart4.ChartArea.AxisX.Max = axisprops.TextBox2.Text
-                    JPC_xmin = axisprops.TextBox1.Text
-                    JPC_xmax = axisprops.TextBox2.Text
+                    JPC_xmin = CDbl(axisprops.TextBox1.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    JPC_xmax = CDbl(axisprops.TextBox2.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 End If
                 If axisprops.CheckBox2.Checked = True Then
                     C1Chart4.ChartArea.AxisX.AutoMajor = True
                     JPC_xspacing = "auto"
                 Else
                     C1Chart4.ChartArea.AxisX.UnitMajor = axisprops.TextBox4.Text
-                    JPC_xspacing = axisprops.TextBox4.Text
+                    JPC_xspacing = CDbl(axisprops.TextBox4.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 End If
                 If axisprops.CheckBox4.Checked = True Then
                     C1Chart4.ChartArea.AxisY.AutoMin = True
@@ -542,8 +542,8 @@ ErrH:
                 Else
                     C1Chart4.ChartArea.AxisY.Min = axisprops.TextBox6.Text
                     C1Chart4.ChartArea.AxisY.Max = axisprops.TextBox5.Text
-                    JPC_ymin = axisprops.TextBox6.Text
-                    JPC_ymax = axisprops.TextBox5.Text
+                    JPC_ymin = CDbl(axisprops.TextBox6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    JPC_ymax = CDbl(axisprops.TextBox5.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
 
                 End If
                 If axisprops.CheckBox3.Checked = True Then
@@ -551,7 +551,7 @@ ErrH:
                     JPC_yspacing = "auto"
                 Else
                     C1Chart4.ChartArea.AxisY.UnitMajor = axisprops.TextBox3.Text
-                    JPC_yspacing = axisprops.TextBox3.Text
+                    JPC_yspacing = CDbl(axisprops.TextBox3.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 End If
             End If
         End If

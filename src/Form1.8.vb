@@ -82,6 +82,7 @@ Partial Public Class Form1
 
         'save current culture and set culture to US
         Dim currCult As System.Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        On Error GoTo export_err
 
         ' Numbers are passed to Excel as strings further down, so the thread must use a "."
         ' decimal separator while Excel reads them. The saved culture is put back after saving.
@@ -569,7 +570,7 @@ Partial Public Class Form1
 
         'give error message if an error something goes wrong during the export procedure
         '-----------------------------------------------------------------------------
-
+export_err:
         Me.Cursor = Cursors.Default
 
 

@@ -85,6 +85,7 @@ Partial Public Class Form1
         ' True set above is what a normal exit returns.
         On Error GoTo save_err
         Dim file As String
+        Dim oldName As String = prName
 
         ' A project that has never been saved is named "NEW", so a plain save still asks for a
         ' file name.
@@ -332,6 +333,10 @@ Partial Public Class Form1
         End If
         Exit Function
 save_err:
+        If fs IsNot Nothing Then fs.Close()
+        ' A failed save keeps the project's name, so a new project still asks for a file next time.
+        prName = oldName
+        TreeView1.Nodes(0).Text = "Project " & prName
         MsgBox("An error occurred while saving the file", MsgBoxStyle.OkOnly, "Error while saving file!")
         Save = False
     End Function

@@ -41,7 +41,10 @@ Public Class CommandTests
         Try
             g.Show()
             Answer(file)
-            g.C1Command2.PerformClick()
+            ' Another program holds the file open for reading.
+            Using holder As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.Read)
+                g.C1Command2.PerformClick()
+            End Using
             Assert.AreEqual(ten, g.Projdat.Tables(0).Select("Column2 is not null").Select(Function(r) CDbl(r(1))).ToArray())
             Assert.AreEqual("Fish", g.Projdat.Tables(0).Rows(0)(2))
             Assert.AreEqual("Fish|", g.Projdat.Tables(2).Rows(0)("Label") & "|" & g.Projdat.Tables(2).Rows(1)("Label"))
@@ -139,6 +142,15 @@ Public Class CommandTests
         Finally
             IO.File.Delete(file)
         End Try
+        ' Sorting kept ten rows; without the small sample the export stops at row 11 and says so.
+        f.C1Command29.PerformClick()
+        f.CheckBox1.Checked = False
+        f.C1Command18.PerformClick()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Answer(TempFile(".xlsx"), "OK")
+        f.C1Command5.PerformClick()
+        Assert.AreSame(culture, Threading.Thread.CurrentThread.CurrentCulture)
+        Assert.AreEqual(Cursors.Default, f.Cursor)
     End Sub
 
     <Test>
@@ -171,23 +183,29 @@ Public Class CommandTests
 
     <Test>
     Public Sub ChartMenusSetTitleAndAxes()
-        Answer(New Action(Of Form)(Sub(dlg)
-                                       CType(dlg, ETX.input).TextBox1.Text = "Histogram of <type>"
-                                       CType(dlg, ETX.input).Button1.PerformClick()
-                                   End Sub))
-        f.ComboBox2.Text = "EC50"
-        f.C1Command6.PerformClick(f.C1Chart3)
-        Assert.AreEqual("Histogram of EC50", f.C1Chart3.Header.Text)
-        Answer(New Action(Of Form)(Sub(dlg)
-                                       Dim axes As ETX.frm_axes = CType(dlg, ETX.frm_axes)
-                                       axes.CheckBox1.Checked = False
-                                       axes.TextBox1.Text = "-1"
-                                       axes.TextBox2.Text = "3"
-                                       axes.Button1.PerformClick()
-                                   End Sub))
-        f.C1Command8.PerformClick(f.C1Chart2)
-        Assert.AreEqual({-1.0, 3.0}, {f.C1Chart2.ChartArea.AxisX.Min, f.C1Chart2.ChartArea.AxisX.Max})
-        Assert.IsFalse(f.C1Chart2.ChartArea.AxisX.AutoMin)
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Answer(New Action(Of Form)(Sub(dlg)
+                                           Dim axes As ETX.frm_axes = CType(dlg, ETX.frm_axes)
+                                           axes.CheckBox1.Checked = False
+                                           axes.TextBox1.Text = "-0,5"
+                                           axes.TextBox2.Text = "3"
+                                           axes.Button1.PerformClick()
+                                       End Sub))
+            f.C1Command8.PerformClick(f.C1Chart2)
+            Answer(New Action(Of Form)(Sub(dlg)
+                                           CType(dlg, ETX.input).TextBox1.Text = "Histogram of <type>"
+                                           CType(dlg, ETX.input).Button1.PerformClick()
+                                       End Sub))
+            f.ComboBox2.Text = "EC50"
+            f.C1Command6.PerformClick(f.C1Chart3)
+            Assert.AreEqual("Histogram of EC50", f.C1Chart3.Header.Text)
+            Assert.AreEqual({-0.5, 3.0}, {f.C1Chart2.ChartArea.AxisX.Min, f.C1Chart2.ChartArea.AxisX.Max})
+            Assert.IsFalse(f.C1Chart2.ChartArea.AxisX.AutoMin)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
     <Test>
     Public Sub SortOrdersTheToxicityDataByValueOrByLabel()
