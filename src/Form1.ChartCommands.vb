@@ -51,7 +51,7 @@ ErrH:
         On Error GoTo 0
     End Sub
 
-    Private Sub C1FlexGrid7_ValidateEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.ValidateEditEventArgs) Handles fg_expdata.ValidateEdit, fg_inputtoxdata.ValidateEdit
+    Private Sub fg_expdata_ValidateEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.ValidateEditEventArgs) Handles fg_expdata.ValidateEdit, fg_inputtoxdata.ValidateEdit
         Dim ret As MsgBoxResult
         ' Existing output depends on the input grid. The user must accept clearing it before any
         ' edit is kept, and declining cancels the edit.

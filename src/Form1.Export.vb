@@ -1,4 +1,3 @@
-Imports C1IBCR = C1.Win.C1Command
 Imports Microsoft.Office
 Imports Microsoft.Office.Interop
 Imports System.Drawing

@@ -9,12 +9,12 @@ Partial Public Class Form1
     ''' <summary>
     ''' The export writes straight to cells through late-bound Excel automation, so every oApp,
     ''' oWorkbook and oWorksheet member is resolved at run time. Any failure jumps to the handler at
-    ''' label 1.
+    ''' export_err.
     ''' </summary>
     Private Sub C1Command5_Click(ByVal sender As Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command5.Click
         export_alt()
         Exit Sub
-        On Error GoTo 1
+        On Error GoTo export_err
         System.Windows.Forms.Application.DoEvents()
         Application.DoEvents()
 
@@ -328,7 +328,7 @@ Partial Public Class Form1
         oWorkbook = Nothing
         oApp = Nothing
         Exit Sub
-1:
+export_err:
         Me.Cursor = Cursors.Default
         MsgBox("An error occured while exporting, please make sure that a version of Microsoft Excel 97 or higher is installed on your PC", MsgBoxStyle.OkOnly, "Export aborted")
         On Error Resume Next

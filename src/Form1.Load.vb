@@ -329,10 +329,10 @@ Partial Public Class Form1
             Projdat.Tables(2).Rows.Add(dr3)
         Next
 
-        ' Errors from here on jump to L0 and end the load silently, so a failure to open a file
-        ' from the command line leaves the new, empty project in place. Errors in the earlier
+        ' Errors from here on jump to load_end and end the load silently, so a failure to open a
+        ' file from the command line leaves the new, empty project in place. Errors in the earlier
         ' setup are not covered by this handler.
-        On Error GoTo L0
+        On Error GoTo load_end
 
         ' Command() returns an empty string when no arguments are given, and VB compares that as
         ' equal to Nothing, so the block is skipped.
@@ -348,7 +348,7 @@ Partial Public Class Form1
                 Open(comm)
             End If
         End If
-L0:
+load_end:
     End Sub
 
 

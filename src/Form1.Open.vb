@@ -150,25 +150,25 @@ eind:           If prName <> "NEW" Then
             ' without them throws.
             Projdat.ReadXml(r)
             r.Close()
-            Dim inputpara As String
-            inputpara = ""
+            Dim labellist As String
+            labellist = ""
 
-            Dim inputstudfooter() As DataRow
+            Dim labelrows() As DataRow
             ' Column 1 of each labelled row becomes a choice in the list for grid column 2, joined
             ' by "|". Labels "A" and "B" give "A|B" once the trailing pipe is cut.
-            inputstudfooter = Projdat.Tables(2).Select("label is not null")
+            labelrows = Projdat.Tables(2).Select("label is not null")
             Dim i As Integer
-            If inputstudfooter.Length > 0 Then
+            If labelrows.Length > 0 Then
                 Me.Label43.Visible = True
                 Me.actlabel = True
                 TextBox3.Text = "From input file"
                 TextBox3.Visible = True
                 Button1.Visible = True
-                For i = 0 To inputstudfooter.Length - 1
-                    inputpara = inputpara & inputstudfooter(i).Item(1) & "|"
+                For i = 0 To labelrows.Length - 1
+                    labellist = labellist & labelrows(i).Item(1) & "|"
                 Next
-                inputpara = Strings.Left(inputpara, Len(inputpara) - 1)
-                fg_inputtoxdata.Cols(2).ComboList = inputpara
+                labellist = Strings.Left(labellist, Len(labellist) - 1)
+                fg_inputtoxdata.Cols(2).ComboList = labellist
             End If
 
             Dim prefdat As DataTable

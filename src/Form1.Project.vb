@@ -30,11 +30,11 @@ Partial Public Class Form1
         Dim i As Integer = 1
         While i <= 200
             tablerow = Projdat.Tables(0).NewRow
-            Dim tablerow4 As System.Data.DataRow = Projdat.Tables(1).NewRow
+            Dim tablerow1 As System.Data.DataRow = Projdat.Tables(1).NewRow
             tablerow(0) = i
-            tablerow4(0) = i
+            tablerow1(0) = i
             Projdat.Tables(0).Rows.Add(tablerow)
-            Projdat.Tables(1).Rows.Add(tablerow4)
+            Projdat.Tables(1).Rows.Add(tablerow1)
             i = i + 1
         End While
 
