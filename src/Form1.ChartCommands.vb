@@ -152,8 +152,7 @@ ErrH:
         ' "<unit>" and "<type>" in the stored text are replaced with the current ComboBox1 and
         ' ComboBox2 selections each time preferences are applied.
         C1Chart2.Header.Text = SSD_title.Replace("<unit>", ComboBox1.Text).Replace("<type>", ComboBox2.Text)
-        Dim convert As New System.ComponentModel.TypeConverter
-        convert = System.ComponentModel.TypeDescriptor.GetConverter(Font.GetType)
+        Dim convert As System.ComponentModel.TypeConverter = System.ComponentModel.TypeDescriptor.GetConverter(Font.GetType)
         C1Chart2.Header.Style.Font = convert.ConvertFromString(SSD_tfont)
         ' Colours are kept as the text of an ARGB Integer and converted back through FromArgb.
         C1Chart2.ChartGroups.Group0.ChartData.SeriesList(0).LineStyle.Color = Color.FromArgb(SSD_linecol)
@@ -253,8 +252,7 @@ ErrH:
         Dim fontstr As String
         fontset.AllowVectorFonts = False
         fontset.AllowVerticalFonts = False
-        Dim convert As New System.ComponentModel.TypeConverter
-        convert = System.ComponentModel.TypeDescriptor.GetConverter(Font.GetType)
+        Dim convert As System.ComponentModel.TypeConverter = System.ComponentModel.TypeDescriptor.GetConverter(Font.GetType)
         If e.ContextInfo.Source.Name = "C1Chart2" Then
             fontset.Font = convert.ConvertFromString(SSD_tfont)
         ElseIf e.ContextInfo.Source.Name = "C1Chart3" Then
@@ -349,8 +347,7 @@ ErrH:
         Dim fontstr As String
         fontset.AllowVectorFonts = False
         fontset.AllowVerticalFonts = False
-        Dim convert As New System.ComponentModel.TypeConverter
-        convert = System.ComponentModel.TypeDescriptor.GetConverter(Font.GetType)
+        Dim convert As System.ComponentModel.TypeConverter = System.ComponentModel.TypeDescriptor.GetConverter(Font.GetType)
         If e.ContextInfo.Source.Name = "C1Chart2" Then
             fontset.Font = convert.ConvertFromString(SSD_lfont)
         ElseIf e.ContextInfo.Source.Name = "C1Chart3" Then

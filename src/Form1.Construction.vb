@@ -36,7 +36,6 @@ Partial Public Class Form1
         outputnode = New System.Windows.Forms.TreeNode()
         output = False
         edited = False
-        pna = False
         actlabel = False
 
         'This call is required by the Windows Form Designer.

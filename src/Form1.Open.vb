@@ -9,10 +9,6 @@ Imports System.Xml
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     ''' <summary>
     ''' Loads a project from the given path, or from the open dialog when file is empty. Old text
     ''' files become a new unsaved project, and XML files replace the data set and the settings.

@@ -34,7 +34,6 @@ Partial Public Class Form1
     Private outputnode As TreeNode
     Private output As Boolean
     Private edited As Boolean
-    Dim pna As Boolean
     Dim full As Boolean
     ''' <summary>
     ''' Starts as Nothing, so code that reads it before a file has been opened or saved must allow

@@ -252,10 +252,9 @@ Public Class Preferences
         Dim dlgFont As New FontDialog
         dlgFont.AllowVectorFonts = False
         dlgFont.AllowVerticalFonts = False
-        Dim cvt As New ComponentModel.TypeConverter
         ' This yields the FontConverter, which turns stored font strings into Font objects and
         ' back.
-        cvt = ComponentModel.TypeDescriptor.GetConverter(Me.Font.GetType)
+        Dim cvt As ComponentModel.TypeConverter = ComponentModel.TypeDescriptor.GetConverter(Me.Font.GetType)
         If ListBox1.SelectedIndex = 0 Then
             dlgFont.Font = cvt.ConvertFromString(SSD_tfont)
         ElseIf ListBox1.SelectedIndex = 1 Then
