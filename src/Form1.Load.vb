@@ -69,7 +69,7 @@ Partial Public Class Form1
         C1FlexGrid3(3, 1) = 0.873
         C1FlexGrid3(4, 1) = 1.035
 
-        'set CvMises critical values
+        'set KolmogorovSmirnov critical values
         C1FlexGrid5(1, 0) = 0.1
         C1FlexGrid5(2, 0) = 0.05
         C1FlexGrid5(3, 0) = 0.025
@@ -79,7 +79,7 @@ Partial Public Class Form1
         C1FlexGrid5(3, 1) = 0.955
         C1FlexGrid5(4, 1) = 1.035
 
-        'set KolmogorovSmirnov critical values
+        'set CvMises critical values
         C1FlexGrid6(1, 0) = 0.1
         C1FlexGrid6(2, 0) = 0.05
         C1FlexGrid6(3, 0) = 0.025
