@@ -7,15 +7,8 @@ Partial Public Class Form1
 #Region " Windows Form Designer generated code "
 
 
-    ''' <summary>
-    ''' Managed members are released only when disposing is True; when called from a finalizer only
-    ''' the base cleanup runs. MyBase.Dispose is always called, so base resources are released
-    ''' either way.
-    ''' </summary>
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
-            ' components stays Nothing when the designer added no component that needs a
-            ' container.
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If

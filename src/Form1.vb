@@ -6,27 +6,11 @@ Imports System.Timers
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' ReadOnly allows assignment only in a field initializer or a constructor of this class. The
-    ''' address cannot be changed while the form is running.
-    ''' </summary>
     Private ReadOnly updateURI As String
-    ''' <summary>
-    ''' Fields declared with Dim at class level are Private, the same as those declared with the
-    ''' Private keyword. Mixing the two forms does not change access.
-    ''' </summary>
     Dim editing As Boolean
-    ''' <summary>
-    ''' Boolean fields start as False, so every flag here begins cleared until code sets it.
-    ''' </summary>
     Dim frst As Boolean
     Dim paste As Boolean
     Dim prName As String
-    ''' <summary>
-    ''' ReadOnly fixes which connection object the form uses for its whole life. The object can
-    ''' still be opened and closed, but it cannot be replaced with a new instance after
-    ''' construction.
-    ''' </summary>
     Private ReadOnly conn As OleDb.OleDbConnection
     Private donot As Boolean
     Private deci As String
@@ -35,28 +19,16 @@ Partial Public Class Form1
     Private output As Boolean
     Private edited As Boolean
     Dim full As Boolean
-    ''' <summary>
-    ''' Starts as Nothing, so code that reads it before a file has been opened or saved must allow
-    ''' for that.
-    ''' </summary>
     Dim currentfile As String
 
     '*************** SSD PREFERENCES ********************
     Dim SSD_title As String
-    ''' <summary>
-    ''' Preference strings start as Nothing until assigned. Comparing Nothing with "" using the VB =
-    ''' operator gives True, but calling a String method on Nothing throws NullReferenceException.
-    ''' </summary>
     Dim SSD_tfont As String
     Dim SSD_xaxis As String
     Dim SSD_yaxis As String
     Dim SSD_lfont As String
     Dim SSD_linecol As String
     Dim SSD_showlegend As String
-    ''' <summary>
-    ''' In VB.NET the single "As String" applies to every name in the list, so the minimum, maximum
-    ''' and spacing are all strings. Any numeric use must parse them first.
-    ''' </summary>
     Dim SSD_xmin, SSD_xmax, SSD_xspacing As String
     Dim SSD_ymin, SSD_ymax, SSD_yspacing As String
 
@@ -76,23 +48,11 @@ Partial Public Class Form1
     Dim JPC_yaxis As String
     Dim JPC_lfont As String
     Dim JPC_linecol As String
-    ''' <summary>
-    ''' As with the SSD limits, all three names share the String type. Axis values must be converted
-    ''' before they are used as numbers.
-    ''' </summary>
     Dim JPC_xmin, JPC_xmax, JPC_xspacing As String
     Dim JPC_ymin, JPC_ymax, JPC_yspacing As String
 
-    ''' <summary>
-    ''' Starts as Nothing until assigned. Code that reads it before any assignment must handle the
-    ''' empty case.
-    ''' </summary>
     Dim exportLocation As String
     Private actlabel As Boolean
-    ''' <summary>
-    ''' Double fields start at 0 until assigned. A zero here is indistinguishable from a statistic
-    ''' that has not been computed yet.
-    ''' </summary>
     Dim dbl_AD As Double
     Dim dbl_CM As Double
     Dim dbl_KS As Double
@@ -103,11 +63,6 @@ Partial Public Class Form1
 
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' WithEvents fields bind Handles clauses to whichever instance the field currently holds.
-    ''' Assigning a new control here detaches the handlers from the old instance and attaches them
-    ''' to the new one.
-    ''' </summary>
     Friend WithEvents StatusBar1 As System.Windows.Forms.StatusBar
     Friend WithEvents C1MainMenu1 As C1.Win.C1Command.C1MainMenu
     Friend WithEvents C1CommandHolder1 As C1.Win.C1Command.C1CommandHolder
@@ -190,10 +145,6 @@ Partial Public Class Form1
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents C1Chart1 As C1.Win.C1Chart.C1Chart
     Friend WithEvents Label16 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' This DataSet and its tables are plain in-memory ADO.NET objects. Their contents exist only
-    ''' in memory unless code elsewhere writes them out.
-    ''' </summary>
     Friend WithEvents Projdat As System.Data.DataSet
     Friend WithEvents DataTable1 As System.Data.DataTable
     Friend WithEvents DataColumn1 As System.Data.DataColumn
